@@ -1,0 +1,16 @@
+Public Class buttonCol
+
+    ''' <summary>
+    ''' Lays out one button docked to fill the whole control.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+End Class
