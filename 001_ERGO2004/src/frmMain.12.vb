@@ -500,18 +500,5 @@ Partial Public Class frmMain
 
 #End Region
 
-#Region " Windows API "
-    ''' <summary>
-    ''' Standard GDI raster operation that copies source pixels unchanged into the destination.
-    ''' </summary>
-    Private Const SRCCOPY As Int32 = &HCC0020
-    ''' <summary>
-    ''' Win32 BitBlt from gdi32. It copies a rectangle from the source device context to the
-    ''' destination and returns False on failure; the captures above ignore that result.
-    ''' </summary>
-    <DllImport("gdi32.dll", EntryPoint:="BitBlt", CharSet:=CharSet.Auto, SetLastError:=True)> _
-     Private Shared Function BitBlt(ByVal hdcDest As IntPtr, ByVal nXDest As Integer, ByVal nYDest As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hdcSrc As IntPtr, ByVal nXSrc As Integer, ByVal nYSrc As Integer, ByVal dwRop As Integer) As Boolean
-    End Function
-#End Region
 
 End Class

@@ -49,6 +49,12 @@ Public Class frmMessageBox
 
     Private m_systemBeep As Boolean
     ''' <summary>
+    ''' Names of the MessageIcon values that callers use.
+    ''' </summary>
+    Public Enum MsgBoxIcons
+        lnfo = 3
+    End Enum
+    ''' <summary>
     ''' 4 means no icon, while 0 to 3 index the images in ilIcons.
     ''' </summary>
     Private m_icon As Integer = 4
