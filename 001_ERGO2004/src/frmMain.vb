@@ -23,16 +23,16 @@ Partial Public Class frmMain
         StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
 
         Dim language As String = Main.Language
-        ' Only the three exact strings "English", "French" and "Spanish" are matched; any other
+        ' Only the three exact strings "english", "francais" and "espanol" are matched; any other
         ' value of Main.Language leaves lblStatus.Tag unset and the width as designed.
         Select Case language
-            Case "English"
+            Case "english"
                 ' lblStatus.Tag holds the message for empty search criteria in the chosen
                 ' language, kept apart from the label's visible Text.
                 lblStatus.Tag = "Criteria blank"
-            Case "French"
+            Case "francais"
                 lblStatus.Tag = "Blanc de critères"
-            Case "Spanish"
+            Case "espanol"
                 lblStatus.Tag = "Espacio en blanco de los criterios"
                 ' Only Spanish changes the form width, setting it to 810 pixels, while English and
                 ' French keep the designer width.
