@@ -54,10 +54,10 @@ Public Class AccessDataTests
 
     <Fact>
     Public Sub HistoryInsertCountAndDelete()
-        Const Check As String = "select count(*) from history where material_key=2 and material_language='english'"
-        Assert.Equal(1, m_data.execSQLstr("insert into history ( material_key, material_language, guide_num, id_num, water, chemical, toxic, spilled ) values (2, 'english', '124', 1017, 'N', 'N', 'Y', 'P')"))
+        Const Check As String = "select count(*) from history where material_key=99 and material_language='english'"
+        Assert.Equal(1, m_data.execSQLstr("insert into history ( material_key, material_language, guide_num, id_num, water, chemical, toxic, spilled ) values (99, 'english', '124', 1017, 'N', 'N', 'Y', 'P')"))
         Assert.Equal(1, m_data.SQLcount(Check))
-        Assert.Equal(1, m_data.execSQLstr("delete from history where material_key = 2 and material_language='english'"))
+        Assert.Equal(1, m_data.execSQLstr("delete from history where material_key = 99 and material_language='english'"))
         Assert.Equal(0, m_data.SQLcount(Check))
         Assert.Equal(-9999, m_data.SQLcount("select count(*) from nowhere"))
     End Sub

@@ -14,8 +14,11 @@ Imports ERGO2004
 Public Class ProgramRun
 
     Public Shared Results As New Dictionary(Of String, String)
-    ''' <summary>Name of the button a step expects to press in the next frmMessageBox it opens.</summary>
-    Public Shared Answer As String
+    ''' <summary>
+    ''' Buttons to press, in turn, in the frmMessageBox windows that the steps open (OK without
+    ''' one); their messages are recorded under "message".
+    ''' </summary>
+    Public Shared Answers As New Queue(Of String)
     Private Shared s_steps As Queue(Of MethodInfo)
     Private Shared s_busy As Boolean
 
@@ -28,17 +31,25 @@ Public Class ProgramRun
     End Sub
 
     Public Shared Function Start(ByVal steps As Type, ParamArray names() As String) As Dictionary(Of String, String)
+        ' Each run starts with no history.
+        Dim data As New TDGData.AccessData("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Folder, "guide2004.mdb"))
+        data.execSQLstr("delete from history")
+        data.Close()
         Dim info As New ProcessStartInfo("mono", "Tests.exe " & steps.FullName & " " & String.Join(" ", names))
         info.WorkingDirectory = Folder
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         Dim results As New Dictionary(Of String, String)
         Using run As Process = Process.Start(info)
-            For Each line As String In run.StandardOutput.ReadToEnd().Split(ControlChars.Lf)
+            Dim output = run.StandardOutput.ReadToEndAsync()
+            If Not run.WaitForExit(60000) Then
+                run.Kill()
+                results("error") = "the program did not close"
+            End If
+            For Each line As String In output.Result.Split(ControlChars.Lf)
                 Dim cut As Integer = line.IndexOf(ControlChars.Tab)
                 If cut > 0 Then results(line.Substring(0, cut)) = line.Substring(cut + 1).Replace("\n", vbLf)
             Next
-            run.WaitForExit()
         End Using
         Return results
     End Function
@@ -47,27 +58,39 @@ Public Class ProgramRun
     Public Shared Sub Main(ByVal args() As String)
         Dim type As Type = GetType(ProgramRun).Assembly.GetType(args(0))
         s_steps = New Queue(Of MethodInfo)(args.Skip(1).Select(Function(n) type.GetMethod(n)))
+        ' Dialogs are answered by a timer of their own: a timer's Tick does not run again while it
+        ' is still running, as it is while a step waits on a dialog.
         Dim timer As New Timer With {.Interval = 150}
+        Dim answering As New Timer With {.Interval = 150}
         AddHandler timer.Tick, AddressOf Tick
+        AddHandler answering.Tick, AddressOf Answer
         timer.Start()
+        answering.Start()
         ERGO2004.main.Main()
         timer.Stop()
+        answering.Stop()
         For Each pair In Results
             Console.WriteLine(pair.Key & ControlChars.Tab & pair.Value.Replace(vbLf, "\n"))
         Next
     End Sub
 
-    Private Shared Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Shared Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         If Application.OpenForms.OfType(Of frmSplash)().Any(Function(f) f.Visible) Then Results("splash") = "shown"
         Dim box As Form = Application.OpenForms.OfType(Of ZalveNex.frmMessageBox)().FirstOrDefault(Function(f) f.Visible)
-        If box IsNot Nothing AndAlso Answer IsNot Nothing Then
-            Dim button As String = Answer
-            Answer = Nothing
-            Results("message") = box.Controls("lblMessage").Text
-            CType(box.Controls(button), Button).PerformClick()
+        If box IsNot Nothing Then
+            Results("message") = If(Results.ContainsKey("message"), Results("message") & " | ", "") & box.Controls("lblMessage").Text
+            CType(box.Controls(If(Answers.Count > 0, Answers.Dequeue(), "btnAccept")), Button).PerformClick()
             Return
         End If
-        If s_busy Then Return
+        Dim other As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso f.GetType().Name = "MessageBoxForm")
+        If other IsNot Nothing Then
+            Results("error") = "message box: " & CStr(other.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(other))
+            other.Close()
+        End If
+    End Sub
+
+    Private Shared Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        If s_busy OrElse Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Visible AndAlso f.Modal AndAlso Not TypeOf f Is frmMain) Then Return
         Dim window As frmMain = Application.OpenForms.OfType(Of frmMain)().LastOrDefault(Function(f) f.Visible AndAlso Not f.IsDisposed)
         If window Is Nothing Then Return
         s_busy = True

@@ -59,25 +59,25 @@ Partial Public Class frmMain
 
         'picking from Water react table
         If ht.Type = DataGrid.HitTestType.Cell And ht.Column >= 3 Then
-            ' Name/ID pairs sit in columns 4/5, 6/7 and 8/9. Double-clicking an ID column (or
-            ' column 3) matches no case, so DangerousGood keeps the values it was constructed
-            ' with.
+            ' Name/ID pairs sit in columns 6/7, 8/9 and 10/11 (formatGrid's Water layout).
+            ' Double-clicking any other column matches no case, so DangerousGood keeps the values
+            ' it was constructed with.
             Select Case ht.Column
-                Case 4
-                    If dgWater(dgWater.CurrentCell.RowNumber, 5) IsNot Nothing Then
-                        DangerousGood.MaterialName = CStr(dgWater(dgWater.CurrentCell.RowNumber, 4))
-                        DangerousGood.IDNumber = CStr(dgWater(dgWater.CurrentCell.RowNumber, 5))
-                    End If
-
                 Case 6
                     If dgWater(dgWater.CurrentCell.RowNumber, 7) IsNot Nothing Then
                         DangerousGood.MaterialName = CStr(dgWater(dgWater.CurrentCell.RowNumber, 6))
                         DangerousGood.IDNumber = CStr(dgWater(dgWater.CurrentCell.RowNumber, 7))
                     End If
+
                 Case 8
                     If dgWater(dgWater.CurrentCell.RowNumber, 9) IsNot Nothing Then
                         DangerousGood.MaterialName = CStr(dgWater(dgWater.CurrentCell.RowNumber, 8))
                         DangerousGood.IDNumber = CStr(dgWater(dgWater.CurrentCell.RowNumber, 9))
+                    End If
+                Case 10
+                    If dgWater(dgWater.CurrentCell.RowNumber, 11) IsNot Nothing Then
+                        DangerousGood.MaterialName = CStr(dgWater(dgWater.CurrentCell.RowNumber, 10))
+                        DangerousGood.IDNumber = CStr(dgWater(dgWater.CurrentCell.RowNumber, 11))
                     End If
             End Select
 

@@ -92,6 +92,16 @@ Partial Public Class frmMain
       End Select
     End Sub
 
+    Private Sub mnuCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCopy.Click
+      ' Copies the selected text of the rich text box in view, the guide page or the white page.
+      Select Case Me.TabControl1.SelectedTab.Tag
+        Case "Guide Pages"
+          Me.rtbGuide.Copy()
+        Case "White Pages"
+          Me.rtbWhite.Copy()
+      End Select
+    End Sub
+
     Private Sub mnuPageSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPageSetup.Click
       If Me.PageSetupDialog1.ShowDialog() = DialogResult.OK Then
         ' Page settings chosen here apply to every later print and preview through PrintDocument1.

@@ -436,11 +436,11 @@ Partial Public Class frmMain
                     .Add(m_sentence)
                 End With
             Case "TIH"
+                ' The TIH query has no guide number or PIH column: styles bound to nothing would
+                ' make Mono's grid drop the last distance column, so they are not added.
                 With m_gc.GridColumnStyles
                     .Add(m_id)
-                    .Add(m_guidenumber)
                     .Add(m_name_of_material)
-                    .Add(m_PihPro)
                     .Add(m_spiso)
                     .Add(m_spday)
                     .Add(m_spnight)

@@ -669,11 +669,11 @@ Partial Public Class frmMain
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
-                    ' Columns 4, 6 and 8 are registered with AddNoTipCol before the grid is
-                    ' formatted and bound.
-                    dgWater.AddNoTipCol(4)
+                    ' The gas name columns 6, 8 and 10 are registered with AddNoTipCol before the
+                    ' grid is formatted and bound.
                     dgWater.AddNoTipCol(6)
                     dgWater.AddNoTipCol(8)
+                    dgWater.AddNoTipCol(10)
                     formatGrid(dgWater, "Water")
                     dgWater.DataSource = dta
                     dgWater.ChangeScrollMax(6)
