@@ -102,6 +102,14 @@ Partial Public Class frmMain
       End Select
     End Sub
 
+    Private Sub PreviewPrint_Click(ByVal sender As Object, ByVal e As ToolBarButtonClickEventArgs)
+      If e.Button Is CType(sender, ToolBar).Buttons(0) Then
+        ' The preview leaves its own controller on the document, which prints to the screen.
+        PrintDocument1.PrintController = New StandardPrintController
+        PrintDocument1.Print()
+      End If
+    End Sub
+
     Private Sub mnuPageSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPageSetup.Click
       If Me.PageSetupDialog1.ShowDialog() = DialogResult.OK Then
         ' Page settings chosen here apply to every later print and preview through PrintDocument1.
@@ -192,9 +200,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub setPrintLanguage()
-      ' Relies on the preview dialog's internal control order: the toolbar is taken to be
-      ' Controls(1). Another order would make this cast fail.
-      Dim pval As ToolBar = CType(PrintPreviewDialog1.Controls(1), ToolBar)
+      ' Takes the preview dialog's toolbar wherever it stands among the dialog's controls
+      ' (Controls(1) on .NET, Controls(0) under Mono).
+      Dim pval As ToolBar = PrintPreviewDialog1.Controls.OfType(Of ToolBar)().First()
       Dim ctrl As Control
       Dim closeText As String
       Dim pageText As String
@@ -233,7 +241,7 @@ Partial Public Class frmMain
 
       ' Only controls whose text is still exactly "Close" or "Page" are renamed. A language
       ' outside the three cases leaves both strings unset.
-      For Each ctrl In PrintPreviewDialog1.Controls(1).Controls
+      For Each ctrl In pval.Controls
         If ctrl.Text = "Close" Then
           ctrl.Text = closeText
         End If

@@ -97,6 +97,12 @@ Partial Public Class frmMain
 
         PrintDocument1.DefaultPageSettings.Margins.Bottom = 50
 
+        ' Mono's print preview leaves its Print button undone: there the button prints the
+        ' document, as it does on Windows.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            AddHandler PrintPreviewDialog1.Controls.OfType(Of ToolBar)().First().ButtonClick, AddressOf PreviewPrint_Click
+        End If
+
         txtUNID.Select()
 
         ' "Search" is the same key the search tab supplies through its Tag when it is selected.

@@ -13,16 +13,29 @@ Public Class RichTextBoxEx
     ''' Pastes the clipboard at the caret; a bitmap is kept as a picture at the caret's place.
     ''' </summary>
     Public Shadows Sub Paste()
-        Dim data As IDataObject = Clipboard.GetDataObject()
-        If data IsNot Nothing AndAlso data.GetDataPresent(DataFormats.Bitmap) Then
+        Dim picture As Image = ClipboardPicture()
+        If picture IsNot Nothing Then
             ' New content set through Text or Rtf holds no placeholder: its pictures are gone.
             If Text.IndexOf(PictureChar) < 0 Then m_pictures.Clear()
-            m_pictures.Insert(CountPictures(SelectionStart), CType(data.GetData(DataFormats.Bitmap), Image))
+            m_pictures.Insert(CountPictures(SelectionStart), picture)
             SelectedText = PictureChar
         Else
             MyBase.Paste()
         End If
     End Sub
+
+    ''' <summary>
+    ''' The picture on the clipboard, if any. Mono's X11 driver keeps what this process put on the
+    ''' clipboard in its own store but reads no image back through X, so it is taken from there.
+    ''' </summary>
+    Private Shared Function ClipboardPicture() As Image
+        Dim data As IDataObject = Clipboard.GetDataObject()
+        If data IsNot Nothing AndAlso data.GetDataPresent(DataFormats.Bitmap) Then Return CType(data.GetData(DataFormats.Bitmap), Image)
+        Dim hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Static Or BindingFlags.Instance
+        Dim store As Object = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")?.GetField("Clipboard", hidden)?.GetValue(Nothing)
+        Dim sources As IDictionary = TryCast(store?.GetType().GetField("source_data", hidden).GetValue(store), IDictionary)
+        Return sources?.Values.OfType(Of Image)().FirstOrDefault()
+    End Function
 
     ''' <summary>
     ''' Draws the text from charFrom (up to charTo) into e.MarginBounds, or only measures it when
@@ -32,6 +45,10 @@ Public Class RichTextBoxEx
         Dim content As String = Text
         Dim area As Rectangle = e.MarginBounds
         Dim g As Graphics = e.Graphics
+        ' Mono's printer graphics (PostScript, with no visible clip) draws text wider than it
+        ' measures it, by 100/72: lines are laid out that much narrower there, and not clipped.
+        Dim printer As Boolean = g.VisibleClipBounds.IsEmpty
+        If printer Then area.Width = area.Width * 72 \ 100
         Dim y As Single = area.Top
         Dim pos As Integer = charFrom
         charTo = Math.Min(charTo, content.Length)
@@ -39,7 +56,7 @@ Public Class RichTextBoxEx
         While pos < charTo
             If content(pos) = PictureChar Then
                 Dim picture As Image = m_pictures(CountPictures(pos))
-                Dim scale As Single = Math.Min(1.0F, area.Width / CSng(picture.Width))
+                Dim scale As Single = Math.Min(1.0F, e.MarginBounds.Width / CSng(picture.Width))
                 Dim height As Single = picture.Height * scale
                 If y + height > area.Bottom AndAlso y > area.Top Then Exit While
                 If Not measureOnly Then g.DrawImage(picture, area.Left, y, picture.Width * scale, height)
@@ -55,6 +72,7 @@ Public Class RichTextBoxEx
             Me.Select(pos, 1)
             Dim pieceFont As Font = If(SelectionFont, Font)
             Dim format As New StringFormat
+            If printer Then format.FormatFlags = StringFormatFlags.NoClip
             Select Case SelectionAlignment
                 Case HorizontalAlignment.Center
                     format.Alignment = StringAlignment.Center
@@ -70,7 +88,7 @@ Public Class RichTextBoxEx
             Else
                 size = g.MeasureString(piece, pieceFont, room, format, fitted, lines)
             End If
-            If size.Height > room.Height OrElse fitted = 0 Then
+            If size.Height > room.Height OrElse (fitted = 0 AndAlso piece.Length > 0) Then
                 ' Nothing more fits on this page; a page that cannot hold even one line takes it.
                 If y > area.Top Then Exit While
                 fitted = Math.Max(fitted, 1)
