@@ -19,6 +19,9 @@ Public Class ProgramRun
     ''' one); their messages are recorded under "message".
     ''' </summary>
     Public Shared Answers As New Queue(Of String)
+    ''' <summary>Whether the next print preview is printed through its Print button before it is closed.</summary>
+    Public Shared PrintFromPreview As Boolean
+    Private Shared s_dialogTicks As Integer
     Private Shared s_steps As Queue(Of MethodInfo)
     Private Shared s_busy As Boolean
 
@@ -82,12 +85,35 @@ Public Class ProgramRun
             CType(box.Controls(If(Answers.Count > 0, Answers.Dequeue(), "btnAccept")), Button).PerformClick()
             Return
         End If
+        Dim preview As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault(Function(f) f.Visible)
+        If preview IsNot Nothing Then
+            ' Closed once it has had time to lay out its pages.
+            s_dialogTicks += 1
+            If s_dialogTicks < 5 Then Return
+            s_dialogTicks = 0
+            Dim bar As ToolBar = preview.Controls.OfType(Of ToolBar)().First()
+            Results("preview") = preview.Text & "|" & bar.Buttons(0).ToolTipText & "|" & bar.Controls.OfType(Of Button)().First().Text
+            If PrintFromPreview Then GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(bar, New Object() {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
+            PrintFromPreview = False
+            preview.Close()
+            Return
+        End If
+        Dim setup As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso Controls(f).Any(Function(c) TypeOf c Is RadioButton AndAlso c.Text.Replace("&", "") = "Landscape"))
+        If setup IsNot Nothing Then
+            CType(Controls(setup).First(Function(c) TypeOf c Is RadioButton AndAlso c.Text.Replace("&", "") = "Landscape"), RadioButton).Checked = True
+            CType(Controls(setup).First(Function(c) TypeOf c Is Button AndAlso c.Text = "OK"), Button).PerformClick()
+            Return
+        End If
         Dim other As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso f.GetType().Name = "MessageBoxForm")
         If other IsNot Nothing Then
             Results("error") = "message box: " & CStr(other.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(other))
             other.Close()
         End If
     End Sub
+
+    Private Shared Function Controls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) Controls(c).Concat({c}))
+    End Function
 
     Private Shared Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         If s_busy OrElse Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Visible AndAlso f.Modal AndAlso Not TypeOf f Is frmMain) Then Return
