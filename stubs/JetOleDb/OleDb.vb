@@ -1,10 +1,9 @@
 ' Stand-in for the Jet OLE DB provider (Microsoft.Jet.OLEDB.4.0) behind AccessData: Mono has no
 ' OleDb and there is no Jet engine here. Compiled into TDGData, these classes take the place of
-' System.Data's OleDb classes there and hand the work to SQLite (Mono.Data.Sqlite): the Data
+' System.Data's OleDb classes there and hand the work to SQLite (stubs/SqliteHost): the Data
 ' Source of the connection string names the database file, and the Jet SQL that the program sends
 ' is rewritten to SQLite's dialect before it runs.
 Imports System.Collections.Generic
-Imports System.Data.Common
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
@@ -14,10 +13,7 @@ Namespace Global.System.Data.OleDb
         Friend ReadOnly Sqlite As SqliteConnection
 
         Public Sub New(ByVal connectionString As String)
-            Dim settings As New DbConnectionStringBuilder()
-            settings.ConnectionString = connectionString
-            Dim file As String = CStr(settings("Data Source")).Replace("\", "/")
-            Sqlite = New SqliteConnection("Data Source=" & file & ";Version=3;FailIfMissing=True")
+            Sqlite = StandIns.SqliteHost.Connect(connectionString)
         End Sub
 
         Public Sub Open()
@@ -71,8 +67,7 @@ Namespace Global.System.Data.OleDb
 
         ''' <summary>The command as SQLite runs it, with the ? parameters bound in order.</summary>
         Friend Function ToSqlite() As SqliteCommand
-            Dim command As New SqliteCommand(JetSql.ToSqlite(m_sql), m_connection.Sqlite)
-            If m_transaction IsNot Nothing Then command.Transaction = m_transaction.Sqlite
+            Dim command As SqliteCommand = StandIns.SqliteHost.Command(JetSql.ToSqlite(m_sql), m_connection.Sqlite, m_transaction?.Sqlite)
             For Each parameter As OleDbParameter In Parameters
                 command.Parameters.Add(New SqliteParameter() With {.Value = parameter.Value})
             Next
