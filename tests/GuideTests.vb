@@ -9,26 +9,23 @@ Public Class GuideTests
     Private Shared ReadOnly R As Dictionary(Of String, String) = ProgramRun.Results
 
     Private Shared Function Run(ByVal language As String, ParamArray steps() As String) As Dictionary(Of String, String)
-        ProgramRun.Settings(language)
-        Dim results = ProgramRun.Start(GetType(GuideTests), steps)
-        Assert.False(results.ContainsKey("error"), If(results.ContainsKey("error"), results("error"), ""))
-        Return results
+        Return ProgramRun.Checked(GetType(GuideTests), language, steps)
     End Function
 
     ' Driving the window as a person would: the pointer over a place, then the control's event.
 
-    Private Shared Sub Raise(ByVal target As Control, ByVal handler As String, ByVal e As EventArgs)
+    Friend Shared Sub Raise(ByVal target As Control, ByVal handler As String, ByVal e As EventArgs)
         GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {e})
     End Sub
 
-    Private Shared Sub DoubleClickCell(ByVal grid As DataGrid, ByVal row As Integer, ByVal column As Integer)
+    Friend Shared Sub DoubleClickCell(ByVal grid As DataGrid, ByVal row As Integer, ByVal column As Integer)
         grid.CurrentCell = New DataGridCell(row, column)
         Dim cell As Rectangle = grid.GetCellBounds(row, column)
         Cursor.Position = grid.PointToScreen(New Point(cell.X + 3, cell.Y + cell.Height \ 2))
         Raise(grid, "OnDoubleClick", EventArgs.Empty)
     End Sub
 
-    Private Shared Sub ClickNode(ByVal tree As TreeView, ByVal node As TreeNode)
+    Friend Shared Sub ClickNode(ByVal tree As TreeView, ByVal node As TreeNode)
         tree.SelectedNode = node
         node.EnsureVisible()
         Cursor.Position = tree.PointToScreen(New Point(node.Bounds.X + 2, node.Bounds.Y + node.Bounds.Height \ 2))

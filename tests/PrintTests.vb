@@ -10,18 +10,12 @@ Public Class PrintTests
     Private Shared s_pages As Integer
 
     Private Shared Function Run(ByVal language As String, ParamArray steps() As String) As Dictionary(Of String, String)
-        ProgramRun.Settings(language)
-        Dim results = ProgramRun.Start(GetType(PrintTests), steps)
-        Assert.False(results.ContainsKey("error"), If(results.ContainsKey("error"), results("error"), ""))
-        Return results
+        Return ProgramRun.Checked(GetType(PrintTests), language, steps)
     End Function
 
     Private Shared Sub Glossary(ByVal w As frmMain)
         w.TabControl1.SelectedIndex = 1
-        Dim node As TreeNode = w.trvIndex.Nodes(0).Nodes(4)
-        w.trvIndex.SelectedNode = node
-        Cursor.Position = w.trvIndex.PointToScreen(New Point(node.Bounds.X + 2, node.Bounds.Y + 2))
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.trvIndex, New Object() {EventArgs.Empty})
+        GuideTests.ClickNode(w.trvIndex, w.trvIndex.Nodes(0).Nodes(4))
         AddHandler w.PrintDocument1.PrintPage, Sub(sender, e) s_pages += 1
     End Sub
 
@@ -39,10 +33,7 @@ Public Class PrintTests
     Public Shared Sub PreviewGuidePage(ByVal w As frmMain)
         w.txtUNID.Text = "1017"
         w.btnSearch.PerformClick()
-        w.dgResults.CurrentCell = New DataGridCell(0, 2)
-        Dim cell As Rectangle = w.dgResults.GetCellBounds(0, 2)
-        Cursor.Position = w.dgResults.PointToScreen(New Point(cell.X + 3, cell.Y + 3))
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.dgResults, New Object() {EventArgs.Empty})
+        GuideTests.DoubleClickCell(w.dgResults, 0, 2)
         w.mnuPrintPreview.PerformClick()
         Dim text As String = w.rtbPrint.Text
         R("pictures") = text.Count(Function(c) c = ChrW(&HFFFC)) & " " & CStr(text.LastIndexOf(ChrW(&HFFFC)) < text.IndexOf("POTENTIAL HAZARDS"))

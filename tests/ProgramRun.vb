@@ -33,6 +33,14 @@ Public Class ProgramRun
             "<toolbar>" & toolbar & "</toolbar><unit>" & unit & "</unit></application>")
     End Sub
 
+    ''' <summary>Start in the language, with the other settings as shipped; an error in a step fails the test.</summary>
+    Public Shared Function Checked(ByVal steps As Type, ByVal language As String, ParamArray names() As String) As Dictionary(Of String, String)
+        Settings(language)
+        Dim results = Start(steps, names)
+        Assert.False(results.ContainsKey("error"), If(results.ContainsKey("error"), results("error"), ""))
+        Return results
+    End Function
+
     Public Shared Function Start(ByVal steps As Type, ParamArray names() As String) As Dictionary(Of String, String)
         ' Each run starts with no history.
         Dim data As New TDGData.AccessData("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Folder, "guide2004.mdb"))
