@@ -36,7 +36,11 @@ Public Class ProgramRun
     ''' <summary>Start in the language, with the other settings as shipped; an error in a step fails the test.</summary>
     Public Shared Function Checked(ByVal steps As Type, ByVal language As String, ParamArray names() As String) As Dictionary(Of String, String)
         Settings(language)
-        Dim results = Start(steps, names)
+        Return Verified(Start(steps, names))
+    End Function
+
+    ''' <summary>The results of a run, after failing the test on an error in a step.</summary>
+    Public Shared Function Verified(ByVal results As Dictionary(Of String, String)) As Dictionary(Of String, String)
         Assert.False(results.ContainsKey("error"), If(results.ContainsKey("error"), results("error"), ""))
         Return results
     End Function

@@ -14,11 +14,6 @@ Public Class ProgramTests
         Return doc.SelectSingleNode("/application/" & name).InnerText
     End Function
 
-    Private Shared Function Check(ByVal results As Dictionary(Of String, String)) As Dictionary(Of String, String)
-        Assert.False(results.ContainsKey("error"), If(results.ContainsKey("error"), results("error"), ""))
-        Return results
-    End Function
-
     ' Steps (each runs on the main window showing at its turn).
 
     Public Shared Sub Opened(ByVal w As frmMain)
@@ -86,7 +81,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub StartShowsSplashThenTheMainWindowWithTheDatabaseOpen()
         ProgramRun.Settings(splash:="true")
-        Dim r = Check(ProgramRun.Start(GetType(ProgramTests), "Opened"))
+        Dim r = ProgramRun.Verified(ProgramRun.Start(GetType(ProgramTests), "Opened"))
         Assert.Equal("ERG 2004", r("title"))
         Assert.Equal("9 Search", r("tabs"))
         Assert.Equal("True", r("database"))
@@ -99,7 +94,7 @@ Public Class ProgramTests
     Public Sub LanguageMenuRebuildsTheWindowAndSavesTheChoice()
         ProgramRun.Settings()
         Try
-            Dim r = Check(ProgramRun.Start(GetType(ProgramTests), "ToFrench", "SaveAndToSpanish", "InSpanish"))
+            Dim r = ProgramRun.Verified(ProgramRun.Start(GetType(ProgramTests), "ToFrench", "SaveAndToSpanish", "InSpanish"))
             Assert.Equal("&File|Search", r("english"))
             Assert.Equal("&Fichier|Rechercher|Rechercher|False", r("french"))
             Assert.Equal("francais", r("saved"))
@@ -112,7 +107,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub UnitsMenuChangesAndSavesTheUnit()
         ProgramRun.Settings()
-        Dim r = Check(ProgramRun.Start(GetType(ProgramTests), "Units"))
+        Dim r = ProgramRun.Verified(ProgramRun.Start(GetType(ProgramTests), "Units"))
         Assert.Equal("imperial True False", r("imperial"))
         Assert.Equal("imperial", r("default"))
         Assert.Equal("metric False True", r("metric"))
@@ -122,7 +117,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub FontMenuSetsTheTextSize()
         ProgramRun.Settings()
-        Dim r = Check(ProgramRun.Start(GetType(ProgramTests), "Fonts"))
+        Dim r = ProgramRun.Verified(ProgramRun.Start(GetType(ProgramTests), "Fonts"))
         Assert.Equal("12 12 True", r("large"))
         Assert.Equal("9 9 True", r("small"))
     End Sub
@@ -130,7 +125,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub AboutSpeaksTheLanguage()
         ProgramRun.Settings("espanol")
-        Dim r = Check(ProgramRun.Start(GetType(ProgramTests), "About"))
+        Dim r = ProgramRun.Verified(ProgramRun.Start(GetType(ProgramTests), "About"))
         Assert.Equal("Acerca de la SELVAZA ERGO 2004|Cerrar", r("about"))
         ProgramRun.Settings()
     End Sub
@@ -138,7 +133,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub ToolbarButtonsSelectTheirTabsAndTheLargeBarUsesImageList2()
         ProgramRun.Settings(toolbar:="large")
-        Dim r = Check(ProgramRun.Start(GetType(ProgramTests), "Toolbar"))
+        Dim r = ProgramRun.Verified(ProgramRun.Start(GetType(ProgramTests), "Toolbar"))
         Assert.Equal("search=0 placard=1 rail=1 road=1 yellow=2 blue=3 guide=4 tih=5 water=6 chemical=7", r("toolbar"))
         Assert.Equal("True 32 678", r("large"))
         ProgramRun.Settings()
