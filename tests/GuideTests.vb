@@ -38,9 +38,15 @@ Public Class GuideTests
         w.txtNameofMaterial.Text = name
         w.txtGuide.Text = guide
         w.btnSearch.PerformClick()
-        Dim found As DataSet = TryCast(w.dgResults.DataSource, DataSet)
-        Dim rows As String = If(found Is Nothing, "", String.Join(",", found.Tables("Results").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("id")))))
-        Return w.lblStatus.Text & " " & rows
+        Return w.lblStatus.Text & " " & Shown(w.dgResults, "id")
+    End Function
+
+    ''' <summary>The cells that the grid shows in the column bound to the field, row by row.</summary>
+    Friend Shared Function Shown(ByVal grid As DataGrid, ByVal field As String) As String
+        If grid.TableStyles.Count = 0 Then Return ""
+        Dim columns As GridColumnStylesCollection = grid.TableStyles(0).GridColumnStyles
+        Dim column As Integer = columns.IndexOf(columns(field))
+        Return String.Join(",", Enumerable.Range(0, grid.VisibleRowCount).Select(Function(row) CStr(grid(row, column))))
     End Function
 
     Private Shared Function Page(ByVal w As frmMain) As String
@@ -88,6 +94,11 @@ Public Class GuideTests
         DoubleClickCell(w.dgResults, 1, 2)
         R("vinyl") = Page(w) & "|" & w.ucTIH.Visible
         R("history") = String.Join(";", w.tvHistory.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+        w.TabControl1.SelectedIndex = 0
+        w.rdaBlue.Checked = True
+        R("blue") = Search(w, "1086 1203", "", "")
+        DoubleClickCell(w.dgResults, 0, 0)
+        R("blue page") = Page(w)
     End Sub
 
     Public Shared Sub FrenchMetric(ByVal w As frmMain)
@@ -141,13 +152,11 @@ Public Class GuideTests
 
     Public Shared Sub TihTable(ByVal w As frmMain)
         w.TabControl1.SelectedIndex = 5
-        Dim table As DataTable = CType(w.dgTIH.DataSource, DataSet).Tables("TIH")
-        R("metric") = CStr(table.Rows(1)("SP_ISOLATE")) & " " & CStr(table.Rows(1)("LP_PROTECT_NIGHT"))
+        R("metric") = CStr(w.dgTIH(1, 2)) & " " & CStr(w.dgTIH(1, 7))
         Dim night As DataGridColumnStyle = w.dgTIH.TableStyles(0).GridColumnStyles("LP_Protect_Night")
         R("night shown") = CStr(w.dgTIH.FirstVisibleColumn + w.dgTIH.VisibleColumnCount > w.dgTIH.TableStyles(0).GridColumnStyles.IndexOf(night))
         w.mnuImperial.PerformClick()
-        table = CType(w.dgTIH.DataSource, DataSet).Tables("TIH")
-        R("imperial") = CStr(table.Rows(1)("SP_ISOLATE")) & " " & CStr(table.Rows(1)("LP_PROTECT_NIGHT"))
+        R("imperial") = CStr(w.dgTIH(1, 2)) & " " & CStr(w.dgTIH(1, 7))
         Dim isolate As Control = w.ucTIHgrid.Controls.Find("Label8", True)(0)
         Raise(isolate, "OnClick", EventArgs.Empty)
         R("izone") = CStr(w.picIzone.Visible)
@@ -254,6 +263,8 @@ Public Class GuideTests
         Assert.Equal("GUIDE 116|Gases - Flammable (Unstable)|Vinyl chloride, stabilized, ID No.1086  Explosive Polymerization Hazard|4|False", r("vinyl"))
         Assert.Equal("WARNING: This material is prone to explosive polymerization.", r("message"))
         Assert.Equal("Vinyl chloride, stabilized { ID No.: 1086; Guide No.: 116P };Chlorine { ID No.: 1017; Guide No.: 124 }", r("history"))
+        Assert.Equal("2 result(s) 1203,1086", r("blue"))
+        Assert.Equal("GUIDE 128|Flammable Liquids (Non-Polar/Water-Immiscible)|Gasoline, ID No.1203|4", r("blue page"))
     End Sub
 
     <Fact>

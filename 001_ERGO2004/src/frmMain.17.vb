@@ -142,7 +142,7 @@ Partial Public Class frmMain
             ' The grid is formatted before the new data source is attached, using the shared "TIH"
             ' column aliases.
             formatGrid(Me.dgTIH, "TIH")
-            Me.dgTIH.DataSource = dset
+            Me.dgTIH.SetDataBinding(dset, "TIH")
         End If
         ' The flag is cleared even when no reload happened, so each later reload needs the Tag set
         ' again.

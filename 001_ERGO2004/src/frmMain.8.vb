@@ -455,7 +455,7 @@ Partial Public Class frmMain
                     totalCount = dta.Tables("Results").Rows.Count
                     formatGrid(dgResults, "Results")
 
-                    dgResults.DataSource = dta
+                    dgResults.SetDataBinding(dta, "Results")
                     dgResults.ChangeScrollMax(2)
                 End If
             End If
