@@ -202,6 +202,45 @@ Public Class GuideTests
         R("all deleted") = CStr(w.tvHistory.Nodes(0).Nodes.Count)
     End Sub
 
+    Public Shared Sub HoverWater(ByVal w As frmMain)
+        w.TabControl1.SelectedIndex = 6
+        Dim cell As Rectangle = w.dgWater.GetCellBounds(0, 2)
+        Raise(w.dgWater, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, cell.X + 3, cell.Y + 3, 0))
+        Dim tips As ToolTip = CType(GetType(DataGridCellTips).GetField("tooltip1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(w.dgWater), ToolTip)
+        R("tip") = tips.GetToolTip(w.dgWater)
+    End Sub
+
+    Public Shared Sub LeaveEmptyResults(ByVal w As frmMain)
+        w.dgResults.Focus()
+        w.TabControl1.SelectedIndex = 2
+        w.TabControl1.SelectedIndex = 0
+        Search(w, "1017", "", "")
+        w.btnReset.PerformClick()
+        w.dgResults.Focus()
+        w.TabControl1.SelectedIndex = 3
+        R("tab") = w.TabControl1.SelectedTab.Text
+    End Sub
+
+    Public Shared Sub HistoryRightClick(ByVal w As frmMain)
+        Search(w, "1017 1203", "", "")
+        DoubleClickCell(w.dgResults, 1, 2)
+        w.TabControl1.SelectedIndex = 0
+        DoubleClickCell(w.dgResults, 0, 2)
+        w.TabControl1.SelectedIndex = 8
+        Dim node As TreeNode = w.tvHistory.Nodes(0).Nodes(1)
+        Dim e As New MouseEventArgs(MouseButtons.Right, 1, node.Bounds.X + 2, node.Bounds.Y + 2, 0)
+        Cursor.Position = w.tvHistory.PointToScreen(e.Location)
+        Dim shown As Boolean
+        AddHandler w.ctxHistory.Popup, Sub() shown = True
+        ProgramRun.PickMenuItem = True
+        ProgramRun.Answers.Enqueue("btnAccept")
+        Raise(w.tvHistory, "OnMouseDown", e)
+        ' Under Mono, a menu shown on the press takes the button's release.
+        If Not shown Then Raise(w.tvHistory, "OnMouseUp", e)
+        Raise(w.tvHistory, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, e.X, e.Y + 30, 0))
+        R("left") = String.Join(";", w.tvHistory.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+    End Sub
+
     Public Shared Sub WhitePages(ByVal w As frmMain)
         w.TabControl1.SelectedIndex = 1
         Dim resources As TreeNode = w.trvIndex.Nodes(0)
@@ -330,6 +369,25 @@ Public Class GuideTests
         Assert.Equal("GUIDE 128|Flammable Liquids (Non-Polar/Water-Immiscible)|Gasoline, ID No.1203|4", r("reopened"))
         Assert.Equal("Chlorine { ID No.: 1017; Guide No.: 124 }", r("one deleted"))
         Assert.Equal("0", r("all deleted"))
+    End Sub
+
+    <Fact>
+    Public Sub HoveringTheWaterTableTipsTheGuideTitle()
+        Assert.Equal("Substances - Water-Reactive - Corrosive", Run("english", "HoverWater")("tip"))
+    End Sub
+
+    <Fact>
+    Public Sub LeavingTheEmptyResultsGridOpensTheTab()
+        Assert.Equal("Name of Material Index", Run("english", "LeaveEmptyResults")("tab"))
+    End Sub
+
+    <Fact>
+    Public Sub RightClickDeletesAHistoryEntryAndTheTreeRunsOn()
+        Dim r = Run("english", "HistoryRightClick")
+        Assert.Equal("Chlorine { ID No.: 1017; Guide No.: 124 }", r("left"))
+        Dim data As New TDGData.AccessData("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.Combine(ProgramRun.Folder, "guide2004.mdb"))
+        Assert.Equal("1017", data.GetOneField("select id_num from history"))
+        data.Close()
     End Sub
 
     <Fact>

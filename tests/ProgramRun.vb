@@ -21,6 +21,11 @@ Public Class ProgramRun
     Public Shared Answers As New Queue(Of String)
     ''' <summary>Whether the next print preview is printed through its Print button before it is closed.</summary>
     Public Shared PrintFromPreview As Boolean
+    ''' <summary>
+    ''' Whether the context menu that a step opens under the pointer gets a click on its first item,
+    ''' by the pointer as a person gives it (xdotool): Mono runs the menu in a loop of its own.
+    ''' </summary>
+    Public Shared PickMenuItem As Boolean
     Private Shared s_dialogTicks As Integer
     Private Shared s_steps As Queue(Of MethodInfo)
     Private Shared s_busy As Boolean
@@ -120,6 +125,9 @@ Public Class ProgramRun
         If other IsNot Nothing Then
             Results("error") = "message box: " & CStr(other.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(other))
             other.Close()
+        ElseIf s_busy AndAlso PickMenuItem Then
+            PickMenuItem = False
+            Process.Start("xdotool", "mousemove_relative 10 10 click 1")
         End If
     End Sub
 

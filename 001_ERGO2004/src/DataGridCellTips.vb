@@ -128,6 +128,17 @@ Public Class DataGridCellTips
 
         End If
     End Sub
+    ''' <summary>
+    ''' Mono's grid starts an edit of the current cell on entering and ends the edit of its list on
+    ''' leaving, which an unbound grid has not: the base calls are left out while there is no data
+    ''' source.
+    ''' </summary>
+    Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+        If Me.DataSource IsNot Nothing Then MyBase.OnEnter(e)
+    End Sub
+    Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+        If Me.DataSource IsNot Nothing Then MyBase.OnLeave(e)
+    End Sub
     Public Property TipColumn() As Integer
         Get
             Return Me.m_tipColumn
