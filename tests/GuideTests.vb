@@ -147,7 +147,10 @@ Public Class GuideTests
         w.TabControl1.SelectedIndex = 4
         w.lstGuide.SelectedIndex = 14
         R("list") = w.lstGuide.Items.Count & " " & w.lstGuide.Items(0).ToString() & "|" & Page(w)
-        R("text") = CStr(w.rtbGuide.Text.Contains("POTENTIAL HAZARDS"))
+        For Each guide As Integer In {140, 172}
+            w.lstGuide.SelectedIndex = guide - 111
+            R(CStr(guide)) = Page(w) & "|" & w.rtbGuide.Lines.Length
+        Next
     End Sub
 
     Public Shared Sub TihTable(ByVal w As frmMain)
@@ -337,6 +340,11 @@ Public Class GuideTests
     Public Sub GuideListShowsTheChosenGuide()
         Dim r = Run("espanol", "GuideList")
         Assert.Equal("62 GUIA 111|GUÍA 125|Gases Corrosivos||4", r("list"))
+        Assert.Equal("GUÍA 140|Oxidantes||4|12", r("140"))
+        Assert.Equal("GUÍA 172|Galio y Mercurio||4|12", r("172"))
+        r = Run("english", "GuideList")
+        Assert.Equal("GUIDE 140|Oxidizers||4|12", r("140"))
+        Assert.Equal("GUIDE 172|Gallium and Mercury||4|12", r("172"))
     End Sub
 
     <Fact>
