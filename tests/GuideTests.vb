@@ -194,10 +194,19 @@ Public Class GuideTests
         ClickNode(w.tvHistory, root.Nodes(1))
         R("reopened") = Page(w)
         w.TabControl1.SelectedIndex = 8
-        ' The right-click's context menu offers mnuHistoryDelete for the node under the pointer.
-        w.tvHistory.SelectedNode = w.tvHistory.Nodes(0).Nodes(0)
+        ' A right-click on the entry, Delete chosen in its menu and answered Yes, then the pointer
+        ' moves on over the tree.
+        Dim node As TreeNode = w.tvHistory.Nodes(0).Nodes(0)
+        Dim e As New MouseEventArgs(MouseButtons.Right, 1, node.Bounds.X + 2, node.Bounds.Y + 2, 0)
+        Cursor.Position = w.tvHistory.PointToScreen(e.Location)
+        Dim shown As Boolean
+        AddHandler w.ctxHistory.Popup, Sub() shown = True
+        ProgramRun.PickMenuItem = True
         ProgramRun.Answers.Enqueue("btnAccept")
-        w.mnuHistoryDelete.PerformClick()
+        Raise(w.tvHistory, "OnMouseDown", e)
+        ' Under Mono, a menu shown on the press takes the button's release.
+        If Not shown Then Raise(w.tvHistory, "OnMouseUp", e)
+        Raise(w.tvHistory, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, e.X, e.Y + 30, 0))
         R("one deleted") = String.Join(";", w.tvHistory.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
         w.tvHistory.SelectedNode = w.tvHistory.Nodes(0)
         ProgramRun.Answers.Enqueue("btnAccept")
@@ -222,26 +231,6 @@ Public Class GuideTests
         w.dgResults.Focus()
         w.TabControl1.SelectedIndex = 3
         R("tab") = w.TabControl1.SelectedTab.Text
-    End Sub
-
-    Public Shared Sub HistoryRightClick(ByVal w As frmMain)
-        Search(w, "1017 1203", "", "")
-        DoubleClickCell(w.dgResults, 1, 2)
-        w.TabControl1.SelectedIndex = 0
-        DoubleClickCell(w.dgResults, 0, 2)
-        w.TabControl1.SelectedIndex = 8
-        Dim node As TreeNode = w.tvHistory.Nodes(0).Nodes(1)
-        Dim e As New MouseEventArgs(MouseButtons.Right, 1, node.Bounds.X + 2, node.Bounds.Y + 2, 0)
-        Cursor.Position = w.tvHistory.PointToScreen(e.Location)
-        Dim shown As Boolean
-        AddHandler w.ctxHistory.Popup, Sub() shown = True
-        ProgramRun.PickMenuItem = True
-        ProgramRun.Answers.Enqueue("btnAccept")
-        Raise(w.tvHistory, "OnMouseDown", e)
-        ' Under Mono, a menu shown on the press takes the button's release.
-        If Not shown Then Raise(w.tvHistory, "OnMouseUp", e)
-        Raise(w.tvHistory, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, e.X, e.Y + 30, 0))
-        R("left") = String.Join(";", w.tvHistory.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
     End Sub
 
     Public Shared Sub WhitePages(ByVal w As frmMain)
@@ -387,15 +376,6 @@ Public Class GuideTests
     <Fact>
     Public Sub LeavingTheEmptyResultsGridOpensTheTab()
         Assert.Equal("Name of Material Index", Run("english", "LeaveEmptyResults")("tab"))
-    End Sub
-
-    <Fact>
-    Public Sub RightClickDeletesAHistoryEntryAndTheTreeRunsOn()
-        Dim r = Run("english", "HistoryRightClick")
-        Assert.Equal("Chlorine { ID No.: 1017; Guide No.: 124 }", r("left"))
-        Dim data As New TDGData.AccessData("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.Combine(ProgramRun.Folder, "guide2004.mdb"))
-        Assert.Equal("1017", data.GetOneField("select id_num from history"))
-        data.Close()
     End Sub
 
     <Fact>
