@@ -42,7 +42,7 @@ Public Class GuideTests
     End Function
 
     ''' <summary>The cells that the grid shows in the column bound to the field, row by row.</summary>
-    Friend Shared Function Shown(ByVal grid As DataGrid, ByVal field As String) As String
+    Private Shared Function Shown(ByVal grid As DataGrid, ByVal field As String) As String
         If grid.TableStyles.Count = 0 Then Return ""
         Dim columns As GridColumnStylesCollection = grid.TableStyles(0).GridColumnStyles
         Dim column As Integer = columns.IndexOf(columns(field))
