@@ -30,8 +30,8 @@ Public Class AccessDataTests
         ' guide_number & polymerization: a Null polymerization joins as empty text.
         Assert.Equal({"116P"}, Column(Search + "name_of_material like '%VINYL%'", "guidenumber"))
         Assert.Equal({"Gases - Corrosive", "Gases - Corrosive", "Gases - Corrosive"}, Column(Search + "guide_number = 125", "sentences"))
-        ' Two criteria: each part carries its ORDER BY, the last one orders the whole UNION.
-        Dim two As String = Search + "id in ( 1203 ,  1017 ) order by blue_key" + vbCrLf + "UNION" + vbCrLf +
+        ' Two criteria: the last part's ORDER BY orders the whole UNION.
+        Dim two As String = Search + "id in ( 1203 ,  1017 )" + vbCrLf + "UNION" + vbCrLf +
                             Search + "guide_number = 125 order by blue_key"
         Assert.Equal({"Ammonia, anhydrous", "Chlorine", "Gasoline", "Hydrogen chloride, anhydrous", "Sulfur dioxide"}, Column(two, "name_of_material"))
     End Sub

@@ -67,6 +67,7 @@ Public Class GuideTests
         w.rdaBlue.Checked = True
         R("both") = Search(w, "1203", "", "125")
         R("blank") = Search(w, "", "", "")
+        R("none") = Search(w, "9999", "", "")
         Search(w, "", "", "147")
         Search(w, "", "", "111")
         Dim letter As New KeyPressEventArgs("A"c)
@@ -173,6 +174,9 @@ Public Class GuideTests
         DoubleClickCell(w.dgWater, 1, 10)
         R("third gas") = Page(w)
         w.TabControl1.SelectedIndex = 6
+        ' Chlorosulfonic acid gives one gas: its second pair is empty.
+        DoubleClickCell(w.dgWater, 0, 8)
+        R("no gas") = Page(w)
         DoubleClickCell(w.dgWater, 2, 2)
         R("material") = Page(w)
     End Sub
@@ -255,6 +259,14 @@ Public Class GuideTests
         R("back") = w.trvIndex.Visible & " " & w.pnlRail.Visible
     End Sub
 
+    Public Shared Sub NoDatabase(ByVal w As frmMain)
+        Search(w, "1017", "", "")
+        R("search") = CStr(w.dgResults.DataSource Is Nothing)
+        w.TabControl1.SelectedIndex = 2
+        w.TabControl1.SelectedIndex = 3
+        R("tab") = w.TabControl1.SelectedTab.Text
+    End Sub
+
     Public Shared Sub Copy(ByVal w As frmMain)
         Search(w, "1017", "", "")
         DoubleClickCell(w.dgResults, 0, 2)
@@ -274,6 +286,7 @@ Public Class GuideTests
         Assert.Equal("3 result(s) 1005,1050,1079", r("guide"))
         Assert.Equal("4 result(s) 1005,1203,1050,1079", r("both"))
         Assert.StartsWith("Criteria blank", r("blank"))
+        Assert.Equal("0 result(s) ", r("none"))
         Assert.Equal("This guidepage has been intentionally left blank. | No materials reference this Guide which pertains to 'Mixed Loads or Unidentified Cargo'." & vbCrLf & vbCrLf &
                      "Access to this Guide must be done through the 'Emergency Response Guide' tab.", r("message"))
         Assert.Equal("True False", r("keys"))
@@ -350,6 +363,7 @@ Public Class GuideTests
     Public Sub WaterTabOpensEachGasAndTheMaterial()
         Dim r = Run("english", "WaterTab")
         Assert.Equal("GUIDE 117|Gases - Toxic - Flammable (Extreme Hazard)|Hydrogen sulfide, ID No.1053|4", r("third gas"))
+        Assert.Equal("GUIDE 117|Gases - Toxic - Flammable (Extreme Hazard)|Hydrogen sulfide, ID No.1053|6", r("no gas"))
         Assert.Equal("GUIDE 137|Substances - Water-Reactive - Corrosive|Thionyl chloride, ID No.1836|4", r("material"))
     End Sub
 
@@ -387,6 +401,23 @@ Public Class GuideTests
         Assert.Equal("GUIDE 111|Mixed Load/Unidentified Cargo||4", r("placard guide"))
         Assert.Equal("True False", r("rail"))
         Assert.Equal("True False", r("back"))
+    End Sub
+
+    <Fact>
+    Public Sub WithoutTheDatabaseTheErrorsAreShownAndTheProgramCloses()
+        Dim database As String = IO.Path.Combine(ProgramRun.Folder, "guide2004.mdb")
+        IO.File.Move(database, database & ".away")
+        Dim r As Dictionary(Of String, String)
+        Try
+            ProgramRun.Settings()
+            r = ProgramRun.Start(GetType(GuideTests), "NoDatabase")
+        Finally
+            IO.File.Move(database & ".away", database)
+        End Try
+        Assert.Equal("True", r("search"))
+        Assert.Equal("Name of Material Index", r("tab"))
+        ' The last error is a message shown, not a fault or a program left open.
+        Assert.StartsWith("message box:", r("error"))
     End Sub
 
     <Fact>

@@ -52,9 +52,11 @@ Public Class ProgramRun
 
     Public Shared Function Start(ByVal steps As Type, ParamArray names() As String) As Dictionary(Of String, String)
         ' Each run starts with no history.
-        Dim data As New TDGData.AccessData("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Folder, "guide2004.mdb"))
-        data.execSQLstr("delete from history")
-        data.Close()
+        If File.Exists(Path.Combine(Folder, "guide2004.mdb")) Then
+            Dim data As New TDGData.AccessData("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Folder, "guide2004.mdb"))
+            data.execSQLstr("delete from history")
+            data.Close()
+        End If
         Dim info As New ProcessStartInfo("mono", "Tests.exe " & steps.FullName & " " & String.Join(" ", names))
         info.WorkingDirectory = Folder
         info.UseShellExecute = False

@@ -71,9 +71,9 @@ Public Class DataGridCellTips
                     tooltip1.Active = False
                     Dim tipMessage, cellValue As String
                     ' A null hovered cell gives empty text for both, which falls to Case Else and
-                    ' an empty tip.
+                    ' an empty tip; a null tip cell gives an empty tip.
                     If Me(m_hitRow, m_hitCol) IsNot DBNull.Value Then
-                        tipMessage = CType(Me(m_hitRow, m_tipColumn), String)
+                        tipMessage = Me(m_hitRow, m_tipColumn).ToString()
                         cellValue = CType(Me(m_hitRow, m_hitCol), String)
                     Else
                         tipMessage = ""

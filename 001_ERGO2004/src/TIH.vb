@@ -380,9 +380,8 @@ Public Class TIH
         ' button itself.
         m_showParent = False
         btnReturn.Visible = False
-        ' Only the list is hidden here; lblProducts keeps whatever visibility ShowWater last gave
-        ' it.
-        lstProducts.Visible = False
+        ' The list is hidden with its caption.
+        ShowWater = False
         ' False is stored as the unit string "False", which matches neither unit case. The cleared
         ' boxes therefore stay empty until a real unit is assigned.
         ChangeUnit = False
@@ -595,12 +594,13 @@ Public Class TIH
     End Sub
 
     ''' <summary>
-    ''' Raises ProductSelected only when the tag is not the "No event" marker. SelectedIndex picks
+    ''' Raises ProductSelected only when the tag is not the "No event" marker and a row is selected
+    ''' (clearing the list leaves none). SelectedIndex picks
     ''' the DangerousGood at the same position in m_waterProducts, which works because both lists
     ''' are filled in the same order.
     ''' </summary>
     Private Sub lstProducts_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstProducts.SelectedIndexChanged
-        If lstProducts.Tag = "" Then
+        If lstProducts.Tag = "" And Me.lstProducts.SelectedIndex > -1 Then
             Dim WaterGas As DangerousGood = m_waterProducts(Me.lstProducts.SelectedIndex)
             RaiseEvent ProductSelected(WaterGas, m_parent, m_waterProducts)
         End If

@@ -60,26 +60,27 @@ Partial Public Class frmMain
         'picking from Water react table
         If ht.Type = DataGrid.HitTestType.Cell And ht.Column >= 3 Then
             ' Name/ID pairs sit in columns 6/7, 8/9 and 10/11 (formatGrid's Water layout).
-            ' Double-clicking any other column matches no case, so DangerousGood keeps the values
-            ' it was constructed with.
+            ' Double-clicking any other column, or a pair with no gas, leaves DangerousGood empty
+            ' and opens no page.
             Select Case ht.Column
                 Case 6
-                    If dgWater(dgWater.CurrentCell.RowNumber, 7) IsNot Nothing Then
+                    If dgWater(dgWater.CurrentCell.RowNumber, 7) IsNot DBNull.Value Then
                         DangerousGood.MaterialName = CStr(dgWater(dgWater.CurrentCell.RowNumber, 6))
                         DangerousGood.IDNumber = CStr(dgWater(dgWater.CurrentCell.RowNumber, 7))
                     End If
 
                 Case 8
-                    If dgWater(dgWater.CurrentCell.RowNumber, 9) IsNot Nothing Then
+                    If dgWater(dgWater.CurrentCell.RowNumber, 9) IsNot DBNull.Value Then
                         DangerousGood.MaterialName = CStr(dgWater(dgWater.CurrentCell.RowNumber, 8))
                         DangerousGood.IDNumber = CStr(dgWater(dgWater.CurrentCell.RowNumber, 9))
                     End If
                 Case 10
-                    If dgWater(dgWater.CurrentCell.RowNumber, 11) IsNot Nothing Then
+                    If dgWater(dgWater.CurrentCell.RowNumber, 11) IsNot DBNull.Value Then
                         DangerousGood.MaterialName = CStr(dgWater(dgWater.CurrentCell.RowNumber, 10))
                         DangerousGood.IDNumber = CStr(dgWater(dgWater.CurrentCell.RowNumber, 11))
                     End If
             End Select
+            If DangerousGood.IDNumber Is Nothing Then Exit Sub
 
             ' The guide number comes from the chosen material rather than from a grid column.
             ' ucTIH is reset before the page opens.

@@ -63,6 +63,8 @@ Partial Public Class frmMain
             BitBlt(memoryDcTIH, 0, 0, ucTIH.Width, ucTIH.Height, dcTIH, 0, 0, SRCCOPY)
             clientGraphicsTIH.ReleaseHdc(dcTIH)
             memoryGraphicsTIH.ReleaseHdc(memoryDcTIH)
+            clientGraphicsTIH.Dispose()
+            memoryGraphicsTIH.Dispose()
             ' Pasting is the route for getting the bitmap into the RTF box, so it replaces
             ' whatever the clipboard held; False means the image is not kept on the clipboard
             ' after the program exits.
@@ -83,6 +85,8 @@ Partial Public Class frmMain
           BitBlt(memoryDc, 0, 0, ucGuideTitle.Width, ucGuideTitle.Height, dc, 0, 0, SRCCOPY)
           clientGraphics.ReleaseHdc(dc)
           memoryGraphics.ReleaseHdc(memoryDc)
+          clientGraphics.Dispose()
+          memoryGraphics.Dispose()
           Clipboard.SetDataObject(bm_control, False)
           Me.rtbPrint.Paste()
           ' The print dialog opens only when the preview dialog returns OK.
@@ -167,6 +171,8 @@ Partial Public Class frmMain
             BitBlt(memoryDcTIH, 0, 0, ucTIH.Width, ucTIH.Height, dcTIH, 0, 0, SRCCOPY)
             clientGraphicsTIH.ReleaseHdc(dcTIH)
             memoryGraphicsTIH.ReleaseHdc(memoryDcTIH)
+            clientGraphicsTIH.Dispose()
+            memoryGraphicsTIH.Dispose()
             Clipboard.SetDataObject(bm_controlTIH, False)
             Me.rtbPrint.Paste()
             ' Trace: caret at 0, TIH image pasted, caret after it, line break inserted, so the
@@ -183,6 +189,8 @@ Partial Public Class frmMain
           BitBlt(memoryDc, 0, 0, ucGuideTitle.Width, ucGuideTitle.Height, dc, 0, 0, SRCCOPY)
           clientGraphics.ReleaseHdc(dc)
           memoryGraphics.ReleaseHdc(memoryDc)
+          clientGraphics.Dispose()
+          memoryGraphics.Dispose()
           Clipboard.SetDataObject(bm_control, False)
           Me.rtbPrint.Paste()
           ' Leaves a line break between the title image and the guide text that follows it.
@@ -197,6 +205,8 @@ Partial Public Class frmMain
             Me.PrintDialog1.ShowDialog()
           End If
       End Select
+      ' The icon is loaded anew for each preview, so this one goes with its close.
+      icon.Dispose()
     End Sub
 
     Private Sub setPrintLanguage()
@@ -472,6 +482,7 @@ Partial Public Class frmMain
 
       ' Every answer other than Yes leaves the history untouched.
       Dim dlgResult As DialogResult = delHisFrm.ShowDialog()
+      delHisFrm.Dispose()
       If dlgResult = DialogResult.Yes Then
         Dim tvHistoryNode As TreeNode
         tvHistoryNode = tvHistory.SelectedNode

@@ -123,11 +123,12 @@ Partial Public Class frmMain
 
         End Select
         Try
-            ' The result table is named "TIH" and is read by that name below; on an exception only
-            ' the message is shown.
+            ' The result table is named "TIH" and is read by that name below; on an exception the
+            ' message is shown and nothing is filled.
             ds = m_TDGData.GetDataSet(sql, "TIH")
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
         ' Runs before either branch is chosen, whether or not a row is found.
         ucTIH.Clear(m_parentexists)
@@ -177,14 +178,17 @@ Partial Public Class frmMain
                     s_message = "Did the material spill in water?"
                     mB = New frmMessageBox(s_message, "Water Reactive Material", "Yes", DialogResult.Yes, "No", DialogResult.No, 200, 120, False)
                     response = mB.ShowDialog()
+                    mB.Dispose()
                 Case "francais"
                     s_message = "Le produit a-t-il été déversé dans l'eau?"
                     mB = New frmMessageBox(s_message, "Matière réagissant à l'eau", "Oui", DialogResult.Yes, "Non", DialogResult.No, 200, 120, False)
                     response = mB.ShowDialog()
+                    mB.Dispose()
                 Case "espanol"
                     s_message = "¿El producto se derramó en el agua?"
                     mB = New frmMessageBox(s_message, "Materiales Reactivos con el Agua", "Sí", DialogResult.Yes, "No", DialogResult.No, 250, 120, False)
                     response = mB.ShowDialog()
+                    mB.Dispose()
             End Select
             ' Closing the dialog any way other than Yes counts as not spilled in water.
             If response = DialogResult.Yes Then
@@ -365,6 +369,7 @@ Partial Public Class frmMain
             dm_message = New frmMessageBox(s_warning, s_explosive, "Ok", DialogResult.OK, "", DialogResult.Cancel, 200, 120, True)
             dm_message.MessageIcon = 2
             dm_message.ShowDialog()
+            dm_message.Dispose()
         End If
 
         rtbGuide.Clear()

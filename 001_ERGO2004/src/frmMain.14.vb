@@ -125,6 +125,7 @@ Partial Public Class frmMain
             m_data_set = m_TDGData.GetDataSet(m_sql, "Gases")
         Catch exp As Exception
             MessageBox.Show(exp.Message)
+            Return m_gasList
         End Try
 
         ' A material matching several rows contributes the gases of every row, appended row by

@@ -289,8 +289,11 @@ Partial Public Class frmMain
         ' embedded in the executable that started the process.
         Dim strm As Stream = mAssembly.GetManifestResourceStream(appName + "." + m_filename)
         Dim bmp As Bitmap
-        ' The bitmap is built from the resource stream, and the stream is closed right after.
-        bmp = New Bitmap(strm)
+        ' The bitmap is a copy of the one read from the resource stream, so it does not need the
+        ' stream, which is closed right after.
+        Using source As New Bitmap(strm)
+            bmp = New Bitmap(source)
+        End Using
         strm.Close()
         Return bmp
     End Function

@@ -347,10 +347,12 @@ Partial Public Class frmMain
                         Dim frmMsg As New frmMessageBox(blankpage, caption, "OK", Windows.Forms.DialogResult.Yes, "", Windows.Forms.DialogResult.Cancel, 200, 120, True)
                         frmMsg.MessageIcon = frmMessageBox.MsgBoxIcons.lnfo
                         frmMsg.ShowDialog()
+                        frmMsg.Dispose()
                     Case Is = "111"
                         Dim frmMsg As New frmMessageBox(UNIDReferenced, caption, "OK", Windows.Forms.DialogResult.Yes, "", Windows.Forms.DialogResult.Cancel, 220, 170, True)
                         frmMsg.MessageIcon = frmMessageBox.MsgBoxIcons.lnfo
                         frmMsg.ShowDialog()
+                        frmMsg.Dispose()
                     Case Else
                         guidenumber = tmpSQLString
                         ' Val and Str turn the text into a number, so "12a" becomes " 12" and text
@@ -359,16 +361,16 @@ Partial Public Class frmMain
                 End Select
 
             End If
-            ' Each partial query gets its own ORDER BY before the parts are joined: rdaBlue sorts
-            ' by blue_key and rdaYellow by yellow_key. If neither option is checked, no ORDER BY
-            ' is added.
+            ' Only the last part to be joined gets the ORDER BY, which then sorts the whole UNION:
+            ' rdaBlue sorts by blue_key and rdaYellow by yellow_key. If neither option is checked,
+            ' no ORDER BY is added.
             If rdaBlue.Checked = True Then
-                If sqlUNID <> "" Then
+                If sqlUNID <> "" And sqlYellowKey = "" And guidenumber = "" Then
 
                     sqlUNID += " order by blue_key"
                 End If
 
-                If sqlYellowKey <> "" Then
+                If sqlYellowKey <> "" And guidenumber = "" Then
 
                     sqlYellowKey += " order by blue_key"
                 End If
@@ -381,12 +383,12 @@ Partial Public Class frmMain
 
             End If
             If rdaYellow.Checked = True Then
-                If sqlUNID <> "" Then
+                If sqlUNID <> "" And sqlYellowKey = "" And guidenumber = "" Then
 
                     sqlUNID += " order by yellow_key"
                 End If
                 'build the query for name of material:
-                If sqlYellowKey <> "" Then
+                If sqlYellowKey <> "" And guidenumber = "" Then
 
                     sqlYellowKey += " order by yellow_key"
                 End If
@@ -430,6 +432,7 @@ Partial Public Class frmMain
                     dta = m_TDGData.GetDataSet(sqlResults, "Results")
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    Exit Sub
                 End Try
 
                 Dim RowCount As Int32 = 0
@@ -440,7 +443,7 @@ Partial Public Class frmMain
                 g_ResultRows.Clear()
 
 
-                ' When no rows come back, the grid keeps its previous data and totalCount stays 0.
+                ' When no rows come back, the grid is emptied and totalCount stays 0.
                 If dta.Tables("Results").Rows.Count > 0 Then
                     For Each myRow In dta.Tables("Results").Rows
                         If myRow("pih") IsNot System.DBNull.Value Then
@@ -457,6 +460,8 @@ Partial Public Class frmMain
 
                     dgResults.SetDataBinding(dta, "Results")
                     dgResults.ChangeScrollMax(2)
+                Else
+                    dgResults.DataSource = Nothing
                 End If
             End If
 
@@ -518,6 +523,7 @@ Partial Public Class frmMain
                         dta = m_TDGData.GetDataSet(tmpSQLString, "Yellow")
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
 
                     Dim RowCount As Int32 = 0
@@ -584,6 +590,7 @@ Partial Public Class frmMain
                         dta = m_TDGData.GetDataSet(tmpSQLString, "Blue")
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                     Dim RowCount As Int32 = 0
                     g_BlueRows.Clear()

@@ -56,11 +56,12 @@ Public Class frmTest
 
             Try
                 ' Opens the Jet database file guide2004.mdb beside the executable; a failure is
-                ' only reported in a message box.
+                ' reported in a message box and ends the run.
                 oTDG = New TDGData.AccessData("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _
                     Application.StartupPath & "\guide2004.mdb;Persist Security Info=False")
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
+                Exit Sub
             End Try
 
             DSData2 = oTDG.GetDataSet("Select keyfield,name_of_material from green", "Green")
@@ -102,14 +103,16 @@ Public Class frmTest
                 DSData2 = oTDG.GetDataSet("select * from yellow where name_of_material like '" _
                     & Replace(yellowMaterial, "'", "''") & "'", "Yellow")
 
-                ' Only the first yellow row returned is copied.
-                DRData3 = DSData2.Tables("Yellow").Rows(0)
+                ' Only the first yellow row returned is copied; a name with none is skipped.
+                If DSData2.Tables("Yellow").Rows.Count > 0 Then
+                    DRData3 = DSData2.Tables("Yellow").Rows(0)
 
-                DRData2 = .NewRow()
-                DRData2("Key") = DRData3("keyfield")
-                DRData2("Name_of_Material") = DRData3("Name_of_Material")
-                DRData2("Guide_number") = DRData3("guide_number")
-                .Rows.Add(DRData2)
+                    DRData2 = .NewRow()
+                    DRData2("Key") = DRData3("keyfield")
+                    DRData2("Name_of_Material") = DRData3("Name_of_Material")
+                    DRData2("Guide_number") = DRData3("guide_number")
+                    .Rows.Add(DRData2)
+                End If
             Next
             ' DataMember names the table, so the grid shows GreenGuide out of the whole DataSet.
             DataGrid1.DataMember = "GreenGuide"

@@ -81,9 +81,11 @@ Module main
             End If
         End If
 		' Each pass rereads settings except the language, so a language chosen through setLanguage
-		' survives, and builds a fresh main window; ShowDialog blocks until that window closes.
+		' survives, and builds a fresh main window; ShowDialog blocks until that window closes. The
+		' printer check holds over the reread print setting.
 		Do While m_apprun
             ReadXML()
+            If numInstalled = 0 Then m_printMenu = False
             m_frmMain = Nothing
             m_frmMain = New frmMain
             m_frmMain.ShowDialog()
@@ -210,7 +212,8 @@ Module main
     ''' </summary>
     Public Sub AppClose()
 
-        m_TDGData.Close()
+        ' The window holds no data object when the database could not be opened.
+        If m_TDGData IsNot Nothing Then m_TDGData.Close()
         m_frmMain.Close()
         m_apprun = False
 

@@ -106,14 +106,17 @@ Public Class AccessData
 
     Public Overloads Overrides Function execSQLstr(ByVal m_sqlstring As String) As Integer
         Dim retval As Integer
+        Dim begun As Boolean = False
 
         Try
             DataBeginTrans()
+            begun = True
             AccessExecute = New OleDbCommand(m_sqlstring, AccessConnection, AccessTrans)
             retval = AccessExecute.ExecuteNonQuery
             DataCommit()
         Catch exc As System.Exception
-            DataRollBack()
+            ' Only a transaction that this call began is rolled back.
+            If begun Then DataRollBack()
             retval = -9999
         End Try
 

@@ -131,14 +131,17 @@ Public Class OracleData
 
     Public Overloads Overrides Function execSQLstr(ByVal m_sqlstring As String) As Integer
         Dim retval As Integer
+        Dim begun As Boolean = False
 
         Try
             DataBeginTrans()
+            begun = True
             OracleExecute = New OracleCommand(m_sqlstring, OracleConnection, OracleTrans)
             retval = OracleExecute.ExecuteNonQuery
             DataCommit()
         Catch exc As System.Exception
-            DataRollBack()
+            ' Only a transaction that this call began is rolled back.
+            If begun Then DataRollBack()
             retval = -9999
         End Try
 

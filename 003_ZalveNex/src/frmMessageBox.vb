@@ -63,6 +63,7 @@ Public Class frmMessageBox
             Return m_icon
         End Get
         Set(ByVal value As Integer)
+            Dim hadIcon As Boolean = pbIcon.Image IsNot Nothing
             m_icon = value
             ' A value outside 0 to 4 matches no case and leaves the current image as it was, but
             ' the layout below still runs.
@@ -81,13 +82,18 @@ Public Class frmMessageBox
             If pbIcon.Image Is Nothing Then
                 lblMessage.BringToFront()
                 pbIcon.Visible = False
+                ' Clearing an icon gives back its room.
+                If hadIcon Then
+                    Me.Width = Me.Width - pbIcon.Width - 15
+                    lblMessage.Left = pbIcon.Left
+                    lblMessage.Width = Me.Width - (pbIcon.Left + 16)
+                End If
             Else
                 pbIcon.BringToFront()
                 lblMessage.Left = pbIcon.Left + pbIcon.Width + 5
-                ' Every assignment that leaves an image widens the form again by the icon width
-                ' plus 15. With the 35-wide icon at left 8, a 200-wide form becomes 250 and the
-                ' label becomes 250 - 56 = 194 wide.
-                Me.Width = Me.Width + pbIcon.Width + 15
+                ' The first image widens the form by the icon width plus 15. With the 35-wide icon
+                ' at left 8, a 200-wide form becomes 250 and the label becomes 250 - 56 = 194 wide.
+                If Not hadIcon Then Me.Width = Me.Width + pbIcon.Width + 15
                 lblMessage.Width = Me.Width - (pbIcon.Left + pbIcon.Width + 5 + 8)
                 ' This centers the icon vertically on the label: a 48-high label at top 8 puts a
                 ' 32-high icon at 8 + 8 = 16.

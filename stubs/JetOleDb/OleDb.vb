@@ -93,8 +93,7 @@ Namespace Global.System.Data.OleDb
 
     ''' <summary>
     ''' Rewrites the Jet SQL the program sends into SQLite's: &amp; joins text with Null taken as empty
-    ''' text, + beside a text literal joins text, len() is length(), and of the parts of a UNION only
-    ''' the last keeps its ORDER BY, which orders the whole result as in Jet.
+    ''' text, + beside a text literal joins text, and len() is length().
     ''' </summary>
     Friend Module JetSql
         Private ReadOnly Tokens As New Regex("'(?:[^']|'')*'|[A-Za-z_]\w*(?:\.[A-Za-z_]\w*)*|\d+(?:\.\d+)?|\s+|.", RegexOptions.Singleline)
@@ -114,27 +113,6 @@ Namespace Global.System.Data.OleDb
                         If t(Near(t, i, -1)).StartsWith("'") OrElse t(Near(t, i, 1)).StartsWith("'") Then t(i) = "||"
                     Case "len"
                         If t(Near(t, i, 1)) = "(" Then t(i) = "length"
-                End Select
-            Next
-
-            ' Each part of a UNION but the last loses its ORDER BY.
-            Dim depth As Integer = 0
-            Dim orderAt As Integer = -1
-            For i As Integer = 0 To t.Count - 1
-                Select Case t(i).ToLowerInvariant()
-                    Case "("
-                        depth += 1
-                    Case ")"
-                        depth -= 1
-                    Case "order"
-                        If depth = 0 Then orderAt = i
-                    Case "union"
-                        If depth = 0 AndAlso orderAt >= 0 Then
-                            For k As Integer = orderAt To i - 1
-                                t(k) = If(k = i - 1, " ", "")
-                            Next
-                        End If
-                        orderAt = -1
                 End Select
             Next
             Return String.Concat(t)

@@ -154,6 +154,7 @@ Inherits DataGridTextBoxColumn
         ' fixed 43 in columns up to 240 wide and 33 otherwise, e.g. 90 characters at width 300
         ' gives 33.
         minheight = CInt(g.MeasureString(rowValue1, Me.TextBox.Font, Me.Width).Height + 4)
+        g.Dispose()
         If minheight < 23 Then minheight = 23
         If rowValue1.Length > 85 Then
             If Me.Width <= 240 Then minheight = 43 Else minheight = 33
