@@ -405,7 +405,7 @@ Public Class GuideTests
 
     <Fact>
     Public Sub WithoutTheDatabaseTheErrorsAreShownAndTheProgramCloses()
-        Dim database As String = IO.Path.Combine(ProgramRun.Folder, "guide2004.mdb")
+        Dim database As String = ProgramRun.Database
         IO.File.Move(database, database & ".away")
         Dim r As Dictionary(Of String, String)
         Try

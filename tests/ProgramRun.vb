@@ -31,6 +31,8 @@ Public Class ProgramRun
     Private Shared s_busy As Boolean
 
     Public Shared ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
+    ''' <summary>The guide database that the program opens, in its folder.</summary>
+    Public Shared ReadOnly Database As String = Path.Combine(Folder, "guide2004.mdb")
 
     Public Shared Sub Settings(Optional ByVal language As String = "english", Optional ByVal splash As String = "false", Optional ByVal toolbar As String = "small", Optional ByVal unit As String = "metric")
         File.WriteAllText(Path.Combine(Folder, "ERGO2004.xml"), "<?xml version=""1.0"" encoding=""utf-8""?>" &
@@ -52,8 +54,8 @@ Public Class ProgramRun
 
     Public Shared Function Start(ByVal steps As Type, ParamArray names() As String) As Dictionary(Of String, String)
         ' Each run starts with no history.
-        If File.Exists(Path.Combine(Folder, "guide2004.mdb")) Then
-            Dim data As New TDGData.AccessData("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Folder, "guide2004.mdb"))
+        If File.Exists(Database) Then
+            Dim data As New TDGData.AccessData("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Database)
             data.execSQLstr("delete from history")
             data.Close()
         End If
