@@ -1,7 +1,7 @@
 Imports System.Drawing.Printing
 Imports System.Runtime.InteropServices
 Imports System.Drawing.Text
-Imports Tarro
+Imports System
 Imports System.ComponentModel
 
 Partial Public Class frmMain

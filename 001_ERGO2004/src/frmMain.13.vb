@@ -1,6 +1,6 @@
 Imports System.Math
 Imports System.Drawing.Printing
-Imports Tarro.Windows.Forms
+Imports System.Windows.Forms
 Imports TDGData
 Imports ZalveNex
 

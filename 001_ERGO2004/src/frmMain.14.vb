@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On 
 Imports System.Drawing.Printing
-Imports Tarro.Windows.Forms
+Imports System.Windows.Forms
 Imports Leadit.Data
 
 Partial Public Class frmMain

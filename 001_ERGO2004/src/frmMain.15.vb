@@ -3,7 +3,6 @@ Imports System.Media
 Imports TDGData
 Imports System.Windows.Forms
 Imports Leadit.ExtendedDataGrid
-Imports Tarro.Windows.Forms
 
 
 Partial Public Class frmMain

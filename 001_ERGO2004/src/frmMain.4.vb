@@ -70,7 +70,7 @@ Partial Public Class frmMain
         Me.pnlPlacards = New System.Windows.Forms.Panel
         Me.picLarge = New System.Windows.Forms.PictureBox
         Me.trvIndex = New System.Windows.Forms.TreeView
-        Me.rtbWhite = New Tarro.Windows.Forms.RichTextBox
+        Me.rtbWhite = New System.Windows.Forms.RichTextBox
         Me.tabYellow = New System.Windows.Forms.TabPage
         Me.dgYellow = New ERGO2004.DataGridCellTips(Me.components)
         Me.tabBlue = New System.Windows.Forms.TabPage
@@ -81,7 +81,7 @@ Partial Public Class frmMain
         Me.picIzone2 = New System.Windows.Forms.PictureBox
         Me.ucTIH = New ERGO2004.TIH
         Me.lstGuide = New System.Windows.Forms.ListBox
-        Me.rtbGuide = New Tarro.Windows.Forms.RichTextBox
+        Me.rtbGuide = New System.Windows.Forms.RichTextBox
         Me.tabTIH = New System.Windows.Forms.TabPage
         Me.ucTIHgrid = New ERGO2004.TIH
         Me.picIzone = New System.Windows.Forms.PictureBox

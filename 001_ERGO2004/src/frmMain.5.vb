@@ -3,7 +3,7 @@
 Imports TDGData
 Imports System.Data.OleDb
 Imports Leadit.ExtendedDataGrid
-Imports Tarro.Windows.Forms.Print
+Imports System.Windows.Forms.Print
 #End Region   'Imports
 
 

@@ -1,7 +1,7 @@
 Imports System.Data
 Imports System.xml
 Imports TDGData
-Imports Tarro.Windows.Forms
+Imports System.Windows.Forms
 Imports Leadit.ExtendedDataGrid
 
 Imports ZalveNex

@@ -152,8 +152,8 @@ Partial Public Class frmMain
     Friend WithEvents lblNameofMaterial As System.Windows.Forms.Label
     Friend WithEvents dgYellow As DataGridCellTips
     Friend WithEvents dgBlue As DataGridCellTips
-    Friend WithEvents rtbWhite As Tarro.Windows.Forms.RichTextBox
-    Friend WithEvents rtbGuide As Tarro.Windows.Forms.RichTextBox
+    Friend WithEvents rtbWhite As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbGuide As System.Windows.Forms.RichTextBox
     Friend WithEvents lstGuide As System.Windows.Forms.ListBox
     Friend WithEvents mnuFont As System.Windows.Forms.MenuItem
    
