@@ -4,21 +4,21 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Reads the current row by column position (0 step type, 1 incident, 2 ID, 3 to 5 flags, 7
-    ''' step), then opens that row's guidance. The sender is used late-bound, so it must expose
-    ''' PointToClient, HitTest, Item and CurrentCell.
+    ''' Reads the current row by column position (0 material, 1 guide number, 2 ID number, 3 to 5
+    ''' flags, 7 key), then opens that row's guide page. The sender is used late-bound, so it must
+    ''' expose PointToClient, HitTest, Item and CurrentCell.
     ''' </summary>
     Private Sub dgBlue_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgBlue.DoubleClick
         Dim hti As DataGrid.HitTestInfo 'To store the details of the clicked object 
-        Dim strID As String 'The Table ID of the clicked row
-        Dim strIncident As String 'Incident Type
-        Dim strStep As String 'Incident Step
-        Dim strStepType As String 'Incident Type IF IT IS A STEPS STUB.
+        Dim strIDNumber As String 'The ID number of the clicked row
+        Dim strGuideNumber As String 'Guide number
+        Dim strKey As String 'Key of the material
+        Dim strMaterial As String 'Name of the material
         Dim clickedPos As New Point 'Store the position of the cell the's clicked
         Dim isSteps As Boolean = False
-        Dim isSpecial As Boolean = False
-        Dim isRoadBlocked As Boolean = False
-        Dim isTopic As Boolean = False
+        Dim isWater As Boolean = False
+        Dim isChemical As Boolean = False
+        Dim isToxic As Boolean = False
 
         'To get the exact cell clicked
         clickedPos = sender.PointToClient(Cursor.Position) 'Translates the screen position to a client space
@@ -26,52 +26,52 @@ Partial Public Class frmMain
 
         'If we are really within the datagrid and store the details
         If hti.Type = DataGrid.HitTestType.Cell Then
-            strIncident = sender.Item(sender.CurrentCell.RowNumber, 1)
-            strStepType = sender.Item(sender.CurrentCell.RowNumber, 0)
-            ' A DBNull ID becomes 0; otherwise the value is converted to an integer and kept
-            ' as its text.
+            strGuideNumber = sender.Item(sender.CurrentCell.RowNumber, 1)
+            strMaterial = sender.Item(sender.CurrentCell.RowNumber, 0)
+            ' A DBNull ID number becomes 0; otherwise the value is converted to an integer and
+            ' kept as its text.
             If Not sender.Item(sender.CurrentCell.RowNumber, 2) Is DBNull.Value Then
-                strID = CInt(sender.Item(sender.CurrentCell.RowNumber, 2))
+                strIDNumber = CInt(sender.Item(sender.CurrentCell.RowNumber, 2))
             Else
-                strID = 0
+                strIDNumber = 0
             End If
             ' Columns 3, 4 and 5 act as flags: any non-null value sets the flag, whatever that
             ' value is.
             If Not sender.Item(sender.CurrentCell.RowNumber, 3) Is DBNull.Value Then
-                isSpecial = True
+                isWater = True
             End If
             If Not sender.Item(sender.CurrentCell.RowNumber, 4) Is DBNull.Value And Not isSteps Then
-                isRoadBlocked = True
+                isChemical = True
             End If
             If Not sender.Item(sender.CurrentCell.RowNumber, 5) Is DBNull.Value And Not isSteps Then
-                isTopic = True
+                isToxic = True
             End If
-            ' strStep stays Nothing when column 7 is null.
+            ' strKey stays Nothing when column 7 is null.
             If Not sender.item(sender.CurrentCell.RowNumber, 7) Is DBNull.Value Then
-                strStep = sender.item(sender.CurrentCell.RowNumber, 7)
+                strKey = sender.item(sender.CurrentCell.RowNumber, 7)
             End If
 
-            'we select the incident, then load the guidelines
+            'we select the guide, then load the guide page
             lstGuide.Tag = "NoUpdate" 'so lstguide doesn't run its own update
             ' Trim strips leading and trailing P characters, so "P125" gives 125 and list
             ' index 14; text that is not numeric after trimming makes CInt throw.
-            Dim NewIndex As Integer = CInt(strIncident.Trim("P"c)) 'we select the incident on the left hand side
+            Dim NewIndex As Integer = CInt(strGuideNumber.Trim("P"c)) 'we select the guide on the left hand side
             lstGuide.SelectedIndex = NewIndex - 111
             ucTIH.Reset(False)
-            GuidePage(strStep, strIncident, strStepType, strID, isSpecial, isRoadBlocked, isTopic, "P", False)
+            GuidePage(strKey, strGuideNumber, strMaterial, strIDNumber, isWater, isChemical, isToxic, "P", False)
         End If
     End Sub
 
     ''' <summary>
-    ''' Follows the same flow as the other grid, but reads the step from column 3. It also fixes
-    ''' the flags as not special, road-blocked and not a topic.
+    ''' Follows the same flow as the other grid, but reads the key from column 3. It also fixes
+    ''' the flags as not water reactive, chemical and not toxic.
     ''' </summary>
     Private Sub dgChemical_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgChemical.DoubleClick
         Dim hti As DataGrid.HitTestInfo 'To store the details of the clicked object 
-        Dim strID As String 'The Table ID of the clicked row
-        Dim strIncident As String 'Incident Type
-        Dim strStep As String 'Incident Step
-        Dim strStepType As String 'Incident Type IF IT IS A STEPS STUB.
+        Dim strIDNumber As String 'The ID number of the clicked row
+        Dim strGuideNumber As String 'Guide number
+        Dim strKey As String 'Key of the material
+        Dim strMaterial As String 'Name of the material
         Dim clickedPos As New Point 'Store the position of the cell the's clicked
 
         'To get the exact cell clicked
@@ -80,19 +80,19 @@ Partial Public Class frmMain
 
         'If we are really within the datagrid and store the details
         If hti.Type = DataGrid.HitTestType.Cell Then
-            strIncident = sender.Item(sender.CurrentCell.RowNumber, 1)
-            strStepType = sender.Item(sender.CurrentCell.RowNumber, 0)
-            strID = sender.Item(sender.CurrentCell.RowNumber, 2)
-            strStep = sender.item(sender.CurrentCell.RowNumber, 3)
+            strGuideNumber = sender.Item(sender.CurrentCell.RowNumber, 1)
+            strMaterial = sender.Item(sender.CurrentCell.RowNumber, 0)
+            strIDNumber = sender.Item(sender.CurrentCell.RowNumber, 2)
+            strKey = sender.item(sender.CurrentCell.RowNumber, 3)
 
-            'we select the incident, then load the guidelines
+            'we select the guide, then load the guide page
             lstGuide.Tag = "NoUpdate" 'so lstguide doesn't run its own update
-            Dim NewIndex As Integer = CInt(strIncident.Trim("P"c)) 'we select the incident on the left hand side
+            Dim NewIndex As Integer = CInt(strGuideNumber.Trim("P"c)) 'we select the guide on the left hand side
             lstGuide.SelectedIndex = NewIndex - 111
 
             ucTIH.Reset(False)
-            GuidePage(strStep, strIncident, _
-                strStepType, strID, False, True, _
+            GuidePage(strKey, strGuideNumber, _
+                strMaterial, strIDNumber, False, True, _
                 False, "P", False)
         End If
     End Sub

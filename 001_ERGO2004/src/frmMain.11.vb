@@ -17,10 +17,10 @@ Partial Public Class frmMain
     Private Sub dgWater_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgWater.DoubleClick
 
         Dim ht As DataGrid.HitTestInfo
-        Dim pp As Object = New Point
+        Dim pp As Point
         Dim DangerousGood As New DangerousGood
-        Dim GuideNumber, sMaterialName, sIDNumber, sID As String
-        Dim iDotPos As Integer
+        Dim GuideNumber, sMaterialName, sIDNumber, sKey As String
+        Dim iGuideNumber As Integer
         Dim blnTIH As Boolean = False
 
         ' DoubleClick gives no mouse coordinates, so the screen cursor position is converted to
@@ -33,11 +33,11 @@ Partial Public Class frmMain
         If ht.Type = DataGrid.HitTestType.Cell And ht.Column < 3 Then
 
             ' Row layout here: ID number in column 0, guide number in column 1, material name in
-            ' column 2, and the ID passed as the first GuidePage argument in column 3.
+            ' column 2, and the key passed as the first GuidePage argument in column 3.
             GuideNumber = CStr(sender.Item(sender.CurrentCell.RowNumber, 1))
             sMaterialName = CStr(sender.Item(sender.CurrentCell.RowNumber, 2))
             sIDNumber = CStr(sender.Item(sender.CurrentCell.RowNumber, 0))
-            sID = CStr(sender.item(sender.CurrentCell.RowNumber, 3))
+            sKey = CStr(sender.item(sender.CurrentCell.RowNumber, 3))
 
             ' A non-null column 4 marks the material as TIH, and that flag is passed to GuidePage.
             If sender.item(sender.CurrentCell.RowNumber, 4) IsNot DBNull.Value Then
@@ -48,13 +48,13 @@ Partial Public Class frmMain
             lstGuide.Tag = "NoUpdate"
             ' Trim removes 'P' characters from both ends before CInt. For example, "125P" becomes
             ' 125, which selects list index 14. CInt throws if the text left over is not numeric.
-            iDotPos = CInt(GuideNumber.Trim("P"c))
+            iGuideNumber = CInt(GuideNumber.Trim("P"c))
 
             'set selected index = page number - 111
-            lstGuide.SelectedIndex = iDotPos - 111
+            lstGuide.SelectedIndex = iGuideNumber - 111
             ' The fifth argument is always True on this path, and the TIH flag goes in the seventh
             ' slot.
-            GuidePage(sID, GuideNumber, sMaterialName, sIDNumber, True, False, blnTIH, "P", False)
+            GuidePage(sKey, GuideNumber, sMaterialName, sIDNumber, True, False, blnTIH, "P", False)
         End If
 
         'picking from Water react table
@@ -99,9 +99,9 @@ Partial Public Class frmMain
         'This code is to prevent the grids from switching focus when the user
         'chooses a new material
         Dim htMouseLoc As System.Windows.Forms.DataGrid.HitTestInfo
-        Dim ptMouseLoc As Object
+        Dim ptMouseLoc As Point
         ptMouseLoc = New Point(e.X, e.Y)
-        htMouseLoc = CType(dgTIH.HitTest(CType(ptMouseLoc, Point)), System.Windows.Forms.DataGrid.HitTestInfo)
+        htMouseLoc = dgTIH.HitTest(ptMouseLoc)
 
         If htMouseLoc.Type = DataGrid.HitTestType.Cell Then
             If picIzone.Visible Then
@@ -128,10 +128,10 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub dgResults_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgResults.MouseUp
         Dim htMouseLoc As System.Windows.Forms.DataGrid.HitTestInfo
-        Dim ptMouseLoc As Object
+        Dim ptMouseLoc As Point
 
         ptMouseLoc = New Point(e.X, e.Y)
-        htMouseLoc = CType(dgResults.HitTest(CType(ptMouseLoc, Point)), System.Windows.Forms.DataGrid.HitTestInfo)
+        htMouseLoc = dgResults.HitTest(ptMouseLoc)
 
         If htMouseLoc.Type = DataGrid.HitTestType.Cell Then
             dgResults.CurrentCell = New System.Windows.Forms.DataGridCell(htMouseLoc.Row, htMouseLoc.Column)
@@ -141,18 +141,18 @@ Partial Public Class frmMain
     End Sub
     ''' <summary>
     ''' Opens the guide page for the double-clicked row of dgResults. Column order depends on
-    ''' rdaBlue, and further columns supply the flags and the record ID.
+    ''' rdaBlue, and further columns supply the flags and the key.
     ''' </summary>
     Private Sub dgResults_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgResults.DoubleClick
         Dim ht As DataGrid.HitTestInfo
-        Dim pp As Object = New Point
+        Dim pp As Point
         Dim GuideNumber As String
         Dim sMaterial As String
-        Dim iDotPosition, iIDnumber, iID As Integer
+        Dim iGuideNumber, iIDnumber, iKey As Integer
         Dim blnTIH As Boolean = False
-        Dim blnTIHTable As Boolean = False
-        Dim blnSCBA As Boolean = False
-        Dim blnBrineSheet As Boolean = False
+        Dim blnWater As Boolean = False
+        Dim blnChemical As Boolean = False
+        Dim blnToxic As Boolean = False
 
 
         pp = sender.PointToClient(Cursor.Position)
@@ -190,22 +190,22 @@ Partial Public Class frmMain
 
             End If
 
-            ' Columns 3, 4 and 5 being non-null set the TIH-table, SCBA and brine-sheet flags
+            ' Columns 3, 4 and 5 being non-null set the water-reactive, chemical and toxic flags
             ' respectively.
             If dgResults(dgResults.CurrentCell.RowNumber, 3) IsNot System.DBNull.Value Then
-                blnTIHTable = True
+                blnWater = True
             End If
             If dgResults(dgResults.CurrentCell.RowNumber, 4) IsNot System.DBNull.Value And blnTIH = False Then
-                blnSCBA = True
+                blnChemical = True
             End If
             If dgResults(dgResults.CurrentCell.RowNumber, 5) IsNot System.DBNull.Value And blnTIH = False Then
-                blnBrineSheet = True
+                blnToxic = True
             End If
 
 
-            ' Column 8 holds the record ID. When it is null, iID stays 0 and "0" is passed.
+            ' Column 8 holds the key. When it is null, iKey stays 0 and "0" is passed.
             If sender.item(sender.CurrentCell.RowNumber, 8) IsNot DBNull.Value Then
-                iID = CInt(CStr(sender.item(sender.CurrentCell.RowNumber, 8)))
+                iKey = CInt(sender.item(sender.CurrentCell.RowNumber, 8))
             End If
 
             'set tag to avoid messages with a row value from the other grid
@@ -213,14 +213,14 @@ Partial Public Class frmMain
             ' Same conversion as in dgWater_DoubleClick: 'P' characters are trimmed and the number
             ' minus 111 becomes the list index. The Tag is set first so lstGuide skips its normal
             ' update.
-            iDotPosition = CInt(GuideNumber.Trim("P"c))
+            iGuideNumber = CInt(GuideNumber.Trim("P"c))
 
             'set selected index = page number - 111
-            lstGuide.SelectedIndex = iDotPosition - 111
+            lstGuide.SelectedIndex = iGuideNumber - 111
 
 
             'open the book
-            GuidePage(CStr(iID), GuideNumber, sMaterial, CStr(iIDnumber), blnTIHTable, blnSCBA, blnBrineSheet, "P", False)
+            GuidePage(CStr(iKey), GuideNumber, sMaterial, CStr(iIDnumber), blnWater, blnChemical, blnToxic, "P", False)
 
 
         End If

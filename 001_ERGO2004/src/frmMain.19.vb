@@ -27,8 +27,8 @@ Partial Public Class frmMain
                         ' loadList adds GUIDE 111 through GUIDE 172 in order. For example, a Tag
                         ' of 128 selects index 17.
                         lstGuide.SelectedIndex = CInt(picLarge.Tag) - 111 'The number 111 needs to be changed if the guide page # changes!!!
-                        ' Opens the page with an empty image source, material name and ID, all
-                        ' three Boolean flags off and page type P. This argument layout matches
+                        ' Opens the page with an empty key, material name and ID, all three
+                        ' Boolean flags off and spilled code P. This argument layout matches
                         ' what the history tree replays.
                         GuidePage("", CInt(picLarge.Tag), "", "", False, False, False, "P", False)
                     End If
@@ -222,7 +222,7 @@ Partial Public Class frmMain
     Public Sub WaterGasSelected(ByVal m_waterGas As DangerousGood, ByVal m_parentDG As DangerousGood, ByVal m_waterProducts As ArrayList) Handles ucTIH.ProductSelected
 
         Dim m_guideNum As String = ""
-        Dim mywater As String = m_waterGas.MaterialName
+        Dim mygasname As String = m_waterGas.MaterialName
         ' Instance is empty for the gas view. WaterParentSelected sets it to water when going back
         ' to the parent material.
         ucTIH.Instance = ""
@@ -245,24 +245,24 @@ Partial Public Class frmMain
 
         ' Doubles each single quote so the name stays inside the SQL string literal. For example,
         ' d'azote becomes d''azote.
-        mywater = Replace(mywater, "'", "''")
+        mygasname = Replace(mygasname, "'", "''")
         ' Each language has its own index table: yellow, jaune or amarillo.
         Select Case main.Language
             Case "english"
                 ' The name match is a contains match, with % on both sides, combined with an exact
                 ' ID. A stored name that is longer than the gas name still matches.
-                m_guideNum = m_TDGData.GetOneField("select Guide_Number from yellow where Name_of_material like '%" & mywater & "%' and ID=" & m_waterGas.IDNumber)
+                m_guideNum = m_TDGData.GetOneField("select Guide_Number from yellow where Name_of_material like '%" & mygasname & "%' and ID=" & m_waterGas.IDNumber)
             Case "francais"
-                m_guideNum = m_TDGData.GetOneField("select Guide_Number from jaune where Name_of_material like '%" & mywater & "%' and ID=" & m_waterGas.IDNumber)
+                m_guideNum = m_TDGData.GetOneField("select Guide_Number from jaune where Name_of_material like '%" & mygasname & "%' and ID=" & m_waterGas.IDNumber)
             Case "espanol"
-                m_guideNum = m_TDGData.GetOneField("select Guide_Number from amarillo where Name_of_material like '%" & mywater & "%' and ID=" & m_waterGas.IDNumber)
+                m_guideNum = m_TDGData.GetOneField("select Guide_Number from amarillo where Name_of_material like '%" & mygasname & "%' and ID=" & m_waterGas.IDNumber)
         End Select
 
         ' Error is the text GetOneField returns when the lookup fails. In that case the guide tab
         ' is left unchanged.
         If m_guideNum <> "Error" Then
-            ' Unlike WaterParentSelected, this passes the page-watch flag and the final Boolean as
-            ' True, with large-map off.
+            ' Unlike WaterParentSelected, this passes the toxic flag and the final Boolean as
+            ' True, with water reactive off.
             GuidePage("", m_guideNum, m_waterGas.MaterialName, m_waterGas.IDNumber, False, False, True, "P", True)
             ' Layout is redone after the page opens, because formatGuideTab reads ucTIH.ShowTIH,
             ' which is set above.
@@ -305,8 +305,8 @@ Partial Public Class frmMain
         m_guideNum = getGuideNum(m_dangerousGood)
 
         If m_guideNum <> "Error" Then
-            ' The parent page is opened with the large-map flag on, where the gas page uses
-            ' page-watch instead.
+            ' The parent page is opened with the water-reactive flag on, where the gas page uses
+            ' the toxic flag instead.
             GuidePage("", m_guideNum, m_dangerousGood.MaterialName, m_dangerousGood.IDNumber, True, False, False, "P", False)
             formatGuideTab()
         End If
@@ -622,13 +622,12 @@ Partial Public Class frmMain
                 If Not tvHistory.GetNodeAt(tvHistory.PointToClient(MousePosition)) Is Nothing And tvHistory.Tag = "" Then
                     tvHistory.SelectedNode = tvHistory.GetNodeAt(tvHistory.PointToClient(MousePosition))
                     If Not tvHistory.SelectedNode.Parent Is Nothing Then
-                        Dim blnLargeMap As Boolean = False
-                        Dim blnSpill_Corner As Boolean = False
-                        Dim blnPage_Watch As Boolean = False
+                        Dim blnWater As Boolean = False
+                        Dim blnChemical As Boolean = False
+                        Dim blnToxic As Boolean = False
                         Dim guidenum As String
                         Dim dg As New DangerousGood
                         Dim n As TreeNode
-                        Dim c() As String
                         Dim idnum As String
                         Dim matname As String
                         Dim dgguidetitle() As String
@@ -637,16 +636,15 @@ Partial Public Class frmMain
 
                         n = tvHistory.SelectedNode
 
-                        ' Is the page normal, or is it a placard/marker page
+                        ' Is the node a material looked up earlier, or a gas it produced
                         dgguidetitle = Split(n.Text, "{")
-                        ' Nodes with a Tag are info or placard pages. Nodes without one are
-                        ' materials, whose guide is looked up again below.
+                        ' Nodes with a Tag are materials looked up earlier. Nodes without one
+                        ' are the gases they produce, whose guide is looked up again below.
                         If Not n.Tag Is Nothing Then
                             matname = Trim(dgguidetitle(0))
-                            c = Split(dgguidetitle(1), ":")
                             dgparts = Split(dgguidetitle(1), ":")
 
-                            guidenum = c(2)
+                            guidenum = dgparts(2)
                             ' Val reads only the leading digits, so the closing brace is dropped.
                             ' The P suffix is added back so that 125P} becomes 125P and not 125.
                             If InStr(guidenum, "P") > 0 Then
@@ -658,26 +656,27 @@ Partial Public Class frmMain
 
                             idnum = Val(dgparts(1))
 
-                            ' The Tag holds five space-separated fields: image source, three Y/N
-                            ' flags for large map, spill corner and page watch, and the page type.
-                            ' Fewer than five fields would make the indexing below fail.
+                            ' The Tag holds five space-separated fields: the material key, three
+                            ' Y/N flags for water reactive, chemical and toxic, and the spilled
+                            ' code. Fewer than five fields would make the indexing below fail.
                             t = Split(n.Tag, " ")
-                            Dim loadFromImage As String = t(0)
-                            If t(1) = "Y" Then blnLargeMap = True
-                            If t(2) = "Y" Then blnSpill_Corner = True
-                            If t(3) = "Y" Then blnPage_Watch = True
-                            Dim guidepagetype As String = t(4)
+                            Dim materialKey As String = t(0)
+                            If t(1) = "Y" Then blnWater = True
+                            If t(2) = "Y" Then blnChemical = True
+                            If t(3) = "Y" Then blnToxic = True
+                            Dim spilled As String = t(4)
 
                             ' The final argument is False, matching the other calls in this file
                             ' that only reopen a page.
-                            GuidePage(loadFromImage, guidenum, matname, idnum, blnLargeMap, blnSpill_Corner, blnPage_Watch, guidepagetype, False)
+                            GuidePage(materialKey, guidenum, matname, idnum, blnWater, blnChemical, blnToxic, spilled, False)
 
                         Else
 
-                            ' In this case it is a Dangerous Good rather than an info page
+                            ' In this case it is a gas produced in water rather than a material
+                            ' looked up earlier
                             matname = Trim(dgguidetitle(0))
 
-                            ' For a material, the guide number is not taken from the node text. It
+                            ' For a gas, the guide number is not taken from the node text. It
                             ' is looked up again in the current language's table, using the stored
                             ' name and ID.
                             dg.MaterialName = matname

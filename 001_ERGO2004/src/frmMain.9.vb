@@ -143,11 +143,11 @@ Partial Public Class frmMain
 
             ' Takes the last three characters of the item text as the guide number; an item ending
             ' in "128" gives "128".
-            Dim m_CaseNo As String = Mid(lstGuide.Text, Len(lstGuide.Text) - 2, 3)
+            Dim m_GuideNumber As String = Mid(lstGuide.Text, Len(lstGuide.Text) - 2, 3)
 
             ' Called with only the guide number and every flag False, so no material-specific
             ' details are shown.
-            GuidePage("", m_CaseNo, "", "", False, False, False, "P", False)
+            GuidePage("", m_GuideNumber, "", "", False, False, False, "P", False)
 
             formatGuideTab()
 
@@ -212,22 +212,22 @@ Partial Public Class frmMain
 
     Private Sub dgYellow_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgYellow.DoubleClick
 
-        Dim m_position As Object = New System.Drawing.Point
+        Dim m_position As System.Drawing.Point
         Dim hti As DataGrid.HitTestInfo
-        Dim m_CaseNo As String
-        Dim m_SbS As String
-        Dim m_Label As String
-        Dim m_Izone2 As String
+        Dim m_GuideNumber As String
+        Dim m_IDNumber As String
+        Dim m_Material As String
+        Dim m_Key As String
         Dim m_PageNo As Integer
-        Dim m_HCrail As Boolean
+        Dim m_Water As Boolean
         Dim m_retire As Boolean
-        Dim m_HCretire As Boolean
-        Dim m_HCZone2 As Boolean
+        Dim m_Chemical As Boolean
+        Dim m_Toxic As Boolean
 
         m_retire = False
-        m_HCrail = False
-        m_HCretire = False
-        m_HCZone2 = False
+        m_Water = False
+        m_Chemical = False
+        m_Toxic = False
 
         ' Calls on sender are late-bound. The cursor is converted to grid coordinates so the hit
         ' test can ignore double-clicks on headers or empty space.
@@ -237,33 +237,33 @@ Partial Public Class frmMain
 
         If hti.Type = DataGrid.HitTestType.Cell Then
 
-            ' Row columns used: 0 is the SbS number (null becomes "0"), 1 the case number, 2 the
-            ' label, 3 to 5 flags that are set when not null, and 7 the Izone2 text.
-            m_CaseNo = CType(sender.Item(sender.CurrentCell.RowNumber, 1), String)
-            m_Label = CType(sender.Item(sender.CurrentCell.RowNumber, 2), String)
+            ' Row columns used: 0 is the ID number (null becomes "0"), 1 the guide number, 2 the
+            ' material, 3 to 5 flags that are set when not null, and 7 the key.
+            m_GuideNumber = CType(sender.Item(sender.CurrentCell.RowNumber, 1), String)
+            m_Material = CType(sender.Item(sender.CurrentCell.RowNumber, 2), String)
 
             If sender.Item(sender.CurrentCell.RowNumber, 0) IsNot DBNull.Value Then
-                m_SbS = CStr(CInt(sender.Item(sender.CurrentCell.RowNumber, 0)))
+                m_IDNumber = CStr(CInt(sender.Item(sender.CurrentCell.RowNumber, 0)))
             Else
-                m_SbS = CStr(0)
+                m_IDNumber = CStr(0)
             End If
 
             If sender.Item(sender.CurrentCell.RowNumber, 3) IsNot DBNull.Value Then
-                m_HCrail = True
+                m_Water = True
             End If
 
             ' m_retire is always False here, so only the column check decides these two flags.
             If sender.Item(sender.CurrentCell.RowNumber, 4) IsNot DBNull.Value And m_retire = False Then
-                m_HCretire = True
+                m_Chemical = True
             End If
 
             If sender.Item(sender.CurrentCell.RowNumber, 5) IsNot DBNull.Value And m_retire = False Then
-                m_HCZone2 = True
+                m_Toxic = True
             End If
 
-            ' If column 7 is null, m_Izone2 stays Nothing when passed to GuidePage.
+            ' If column 7 is null, m_Key stays Nothing when passed to GuidePage.
             If sender.item(sender.CurrentCell.RowNumber, 7) IsNot DBNull.Value Then
-                m_Izone2 = CType(sender.item(sender.CurrentCell.RowNumber, 7), String)
+                m_Key = CType(sender.item(sender.CurrentCell.RowNumber, 7), String)
             End If
 
             ' "NoUpdate" stops the SelectedIndex change below from rebuilding the page with empty
@@ -271,11 +271,11 @@ Partial Public Class frmMain
             lstGuide.Tag = "NoUpdate"
             ' Trim strips P from both ends, so "P128" gives 128 and the list index 128 - 111 = 17;
             ' the list must start at guide 111. CInt throws if what remains is not a number.
-            m_PageNo = CInt(m_CaseNo.Trim("P"c))
+            m_PageNo = CInt(m_GuideNumber.Trim("P"c))
             lstGuide.SelectedIndex = m_PageNo - 111 'ie get index for page no
 
             Call ucTIH.Reset(False)
-            Call GuidePage(m_Izone2, m_CaseNo, m_Label, m_SbS, m_HCrail, m_HCretire, m_HCZone2, "P", False)
+            Call GuidePage(m_Key, m_GuideNumber, m_Material, m_IDNumber, m_Water, m_Chemical, m_Toxic, "P", False)
 
         End If
 
@@ -287,9 +287,8 @@ Partial Public Class frmMain
     Private Sub dgYellow_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgYellow.MouseUp
 
         Dim p As New Point(e.X, e.Y)
-        Dim m_point As Object = p
 
-        Dim hti As DataGrid.HitTestInfo = dgYellow.HitTest(m_point)
+        Dim hti As DataGrid.HitTestInfo = dgYellow.HitTest(p)
 
         If hti.Type = DataGrid.HitTestType.Cell Then
             dgYellow.CurrentCell = New DataGridCell(hti.Row, hti.Column)
@@ -304,9 +303,8 @@ Partial Public Class frmMain
     Private Sub dgBlue_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgBlue.MouseUp
 
         Dim p As New Point(e.X, e.Y)
-        Dim m_point As Object = p
 
-        Dim hti As DataGrid.HitTestInfo = dgBlue.HitTest(m_point)
+        Dim hti As DataGrid.HitTestInfo = dgBlue.HitTest(p)
 
         If hti.Type = DataGrid.HitTestType.Cell Then
             dgBlue.CurrentCell = New DataGridCell(hti.Row, hti.Column)
