@@ -326,7 +326,7 @@ Partial Public Class frmMain
     ''' when m_key is given.
     ''' </summary>
     Private Sub GuidePage(ByVal m_key As String, ByVal m_guidenum As String, Optional ByVal m_material As String = "", Optional ByVal m_idnum As String = "", Optional ByVal m_water As Boolean = False, Optional ByVal m_chemical As Boolean = False, Optional ByVal m_toxic As Boolean = False, Optional ByVal m_spilled As String = "P", Optional ByVal m_parentexists As Boolean = False)
-        Dim code As Integer
+        Dim padWidth As Integer
         Dim total As Integer
         Dim ds As DataSet
         Dim explosive As Boolean
@@ -340,7 +340,7 @@ Partial Public Class frmMain
         Dim s_warning As String
         Dim s_explosive As String
         Dim dr As DataRow
-        Dim s_what As String
+        Dim s_sql As String
 
         s_title = ""
         total = 0
@@ -447,7 +447,7 @@ Partial Public Class frmMain
             Case "english"
                 ' ORDER BY guides_pages.key fixes the row order that the per-code formatting and
                 ' the second-row product line below rely on.
-                s_what = "SELECT sentences, code " & _
+                s_sql = "SELECT sentences, code " & _
                          "FROM sentences_english, guides_pages " & _
                          "WHERE sentences_english.key = sentences_key " & _
                          "And guide_page = " & m_guidenum & " ORDER BY guides_pages.key"
@@ -456,7 +456,7 @@ Partial Public Class frmMain
                     s_polymerization = " Explosive Polymerization Hazard"
                 End If
             Case "francais"
-                s_what = "SELECT sentences, code " & _
+                s_sql = "SELECT sentences, code " & _
                          "FROM sentences_french, guides_pages " & _
                          "WHERE sentences_french.key = sentences_key " & _
                          "And guide_page = " & m_guidenum & " ORDER BY guides_pages.key"
@@ -465,7 +465,7 @@ Partial Public Class frmMain
                     s_polymerization = "Risque de polymérisation explosive"
                 End If
             Case "espanol"
-                s_what = "SELECT sentences, code " & _
+                s_sql = "SELECT sentences, code " & _
                          "FROM sentences_spanish, guides_pages " & _
                          "WHERE sentences_spanish.key = sentences_key " & _
                          "And guide_page = " & m_guidenum & " ORDER BY guides_pages.key"
@@ -478,7 +478,7 @@ Partial Public Class frmMain
         ' instead.
         If Not m_guidenum.StartsWith("147") Then
             Try
-                ds = m_TDGData.GetDataSet(s_what, "Guide")
+                ds = m_TDGData.GetDataSet(s_sql, "Guide")
 
                 For Each dr In ds.Tables("Guide").Rows
                     ' Counts rows read so that the second row can be found below.
@@ -541,7 +541,7 @@ Partial Public Class frmMain
                 ' Runs once after all rows, so the title's final height is used; the height is
                 ' changed relative to its current value, not set outright.
                 rtbGuide.Height = rtbGuide.Height - (ucGuideTitle.Height - 56)
-                rtbGuide.Top = ucGuideTitle.Top + ucGuideTitle.Height + CInt(5)
+                rtbGuide.Top = ucGuideTitle.Top + ucGuideTitle.Height + 5
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
@@ -549,14 +549,14 @@ Partial Public Class frmMain
             ' The blank lines push the notice down the page.
             rtbGuide.AppendText(vbCrLf & vbCrLf & vbCrLf & vbCrLf & vbCrLf & vbCrLf & vbCrLf & vbCrLf)
             If s_pageblank.Length = 13 Then
-                code = 65
+                padWidth = 65
             Else
-                code = 60
+                padWidth = 60
             End If
-            ' PadLeft right-aligns the notice in code characters; the 29-character English text
-            ' with code 60 gets 31 leading spaces, and the empty s_title pads to 60 spaces.
-            s_pageblank = s_pageblank.PadLeft(code, " "c)
-            s_title = s_title.PadRight(code, " "c)
+            ' PadLeft right-aligns the notice in padWidth characters; the 29-character English
+            ' text with padWidth 60 gets 31 leading spaces, and the empty s_title pads to 60 spaces.
+            s_pageblank = s_pageblank.PadLeft(padWidth, " "c)
+            s_title = s_title.PadRight(padWidth, " "c)
             s_pageblank &= s_title & vbCrLf
             rtbGuide.SelectionAlignment = HorizontalAlignment.Left
             rtbGuide.SelectionFont = New Font("Arial", m_fontsize + 2, FontStyle.Bold)
@@ -575,9 +575,9 @@ Partial Public Class frmMain
             If gases.Count > 0 Then
                 ' Each gas is added to ucTIH by name and ID, then GasMessage receives the whole
                 ' list together with the material built from the caller's name and ID.
-                Dim data As New DangerousGood, strings() As Object = gases.ToArray
+                Dim data As DangerousGood
                 For x As Integer = 0 To gases.Count - 1
-                    data = CType(strings(x), DangerousGood)
+                    data = CType(gases(x), DangerousGood)
                     ucTIH.AddProduct(data.MaterialName, data.IDNumber)
                 Next
                 GasMessage(gases, dg)

@@ -21,9 +21,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub GasMessage(ByVal m_gases As ArrayList, ByVal m_material As DangerousGood)
 
-        Dim m_resp As DialogResult
-        Dim m_dangergas As New DangerousGood
-        Dim m_farr() As Object = m_gases.ToArray()
+        Dim m_dangergas As DangerousGood
         Dim m_i As Integer
         Dim m_item As String = ""
         Dim m_itemlist As String = ""
@@ -32,7 +30,7 @@ Partial Public Class frmMain
         ' Every gas gets a trailing ", " here, so two gases named A and B give "A, B, " at this
         ' point.
         For m_i = 0 To m_gases.Count - 1
-            m_dangergas = CType(m_farr(m_i), DangerousGood)
+            m_dangergas = CType(m_gases(m_i), DangerousGood)
             m_itemlist = m_itemlist & m_dangergas.MaterialName & ", "
         Next
         ' Drops the final two characters, so "A, B, " becomes "A, B".
@@ -85,7 +83,7 @@ Partial Public Class frmMain
         ' The icon is set after the Select so it applies to whichever language branch built the
         ' box; ShowDialog blocks until the user closes it.
         m_obox.MessageIcon = 2
-        m_resp = m_obox.ShowDialog
+        m_obox.ShowDialog()
 
     End Sub
 
@@ -162,14 +160,14 @@ Partial Public Class frmMain
         Dim m_count As Integer
         Dim m_delete As String
         Dim m_fValue As Integer
-        Dim m_sql As String
-        Dim m_check As String
         Dim m_values As String
+        Dim m_check As String
+        Dim m_sql As String
 
         ' Opens the INSERT with the key as the first value. The remaining values are built
-        ' separately in m_sql, in the same order as the column list: language, guide number, ID
+        ' separately in m_values, in the same order as the column list: language, guide number, ID
         ' number, water, chemical, toxic, spilled.
-        m_values = "insert into history ( material_key, material_language, guide_num, id_num, water, chemical, toxic, spilled" & " ) values (" & _
+        m_sql = "insert into history ( material_key, material_language, guide_num, id_num, water, chemical, toxic, spilled" & " ) values (" & _
         m_key & ", "
 
         ' The count is scoped to both key and language, so the same material looked up in another
@@ -197,49 +195,49 @@ Partial Public Class frmMain
             MessageBox.Show(exp.Message, "ERGO Error")
         End Try
 
-        ' m_sql starts as Nothing, and VB string concatenation treats Nothing as an empty string,
+        ' m_values starts as Nothing, and VB string concatenation treats Nothing as an empty string,
         ' so this produces just the quoted language value.
-        m_sql = m_sql & "'" & getLanguage(False).ToLower & "', "
+        m_values = m_values & "'" & getLanguage(False).ToLower & "', "
         ' The guide number is quoted with its single quotes doubled, while the ID number that
         ' follows is inserted unquoted as a numeric value.
-        m_sql = m_sql & "'" & Replace(m_guidenum, "'", "''") & "', "
-        m_sql = m_sql & m_unid & ", "
+        m_values = m_values & "'" & Replace(m_guidenum, "'", "''") & "', "
+        m_values = m_values & m_unid & ", "
 
         ' Each Boolean flag becomes 'Y' for True and 'N' for False.
         If m_water = True Then
-            m_sql = m_sql & "'Y', "
+            m_values = m_values & "'Y', "
         Else
-            m_sql = m_sql & "'N', "
+            m_values = m_values & "'N', "
         End If
 
         If m_chemical = True Then
-            m_sql = m_sql & "'Y', "
+            m_values = m_values & "'Y', "
         Else
-            m_sql = m_sql & "'N', "
+            m_values = m_values & "'N', "
         End If
 
         If m_toxic = True Then
-            m_sql = m_sql & "'Y', "
+            m_values = m_values & "'Y', "
         Else
-            m_sql = m_sql & "'N', "
+            m_values = m_values & "'N', "
         End If
 
         ' Only the codes Y, N and P are copied into the statement as the spilled value.
         Select Case m_spilled
             Case "Y"
-                m_sql = m_sql & "'Y'"
+                m_values = m_values & "'Y'"
             Case "N"
-                m_sql = m_sql & "'N'"
+                m_values = m_values & "'N'"
             Case "P"
-                m_sql = m_sql & "'P'"
+                m_values = m_values & "'P'"
         End Select
 
-        m_sql = m_sql & ")"
+        m_values = m_values & ")"
 
-        m_values = m_values & m_sql
+        m_sql = m_sql & m_values
 
         Try
-            m_fValue = m_TDGData.execSQLstr(m_values)
+            m_fValue = m_TDGData.execSQLstr(m_sql)
         Catch exp As Exception
             MessageBox.Show(exp.Message)
         End Try

@@ -21,11 +21,10 @@ Partial Public Class frmMain
         ' space so they sit apart from the brace and semicolon in node text.
         Dim dgcontents(2) As String
         Dim tmpwater As String
-        Dim dg As New DangerousGood
+        Dim dg As DangerousGood
         Dim i As Integer, tmpval As DataRow
         Dim tn As TreeNode
         Dim gases As ArrayList
-        Dim gasArray() As Object
         Dim dsYellow As DataSet
 
         tvHistory.Nodes.Clear()
@@ -131,9 +130,8 @@ Partial Public Class frmMain
                                     ' for this ID and name. Each one becomes a child node with the
                                     ' toxic icon and an ID label, but no guide label.
                                     gases = gasesProduced(dr.Item("id_num"), tmpval("name_of_material"))
-                                    gasArray = gases.ToArray
                                     For i = 0 To gases.Count - 1
-                                        dg = CType(gasArray(i), DangerousGood)
+                                        dg = CType(gases(i), DangerousGood)
                                         Dim sn As TreeNode = t.Nodes.Add(dg.MaterialName & " {" & dgcontents(1) & dg.IDNumber & " }")
                                         sn.ImageIndex = 10
                                         sn.SelectedImageIndex = 10

@@ -256,7 +256,7 @@ Partial Public Class frmMain
         ' kept in Tag while the box keeps what the user typed.
         txtNameofMaterial.Tag = Replace(txtNameofMaterial.Text, "'", "''")
         Dim dta As System.Data.DataSet
-        Dim guidenumber As String
+        Dim sqlGuide As String
         Dim sqlUNID As String
 
         ' If all three boxes are empty, no query runs and the status bar shows the text stored in
@@ -327,12 +327,12 @@ Partial Public Class frmMain
             End If
 
 
-            Dim sqlYellowKey As String
+            Dim sqlName As String
             If Len(txtNameofMaterial.Text) > 0 Then
-                sqlYellowKey = tmpSQLString
+                sqlName = tmpSQLString
                 ' This matches the text anywhere in the material name, using the quote-escaped
                 ' copy held in Tag.
-                sqlYellowKey += "name_of_material like '%" + CStr(txtNameofMaterial.Tag) + "%'"
+                sqlName += "name_of_material like '%" + CStr(txtNameofMaterial.Tag) + "%'"
             End If
 
             If Len(txtGuide.Text) > 0 Then
@@ -354,10 +354,10 @@ Partial Public Class frmMain
                         frmMsg.ShowDialog()
                         frmMsg.Dispose()
                     Case Else
-                        guidenumber = tmpSQLString
+                        sqlGuide = tmpSQLString
                         ' Val and Str turn the text into a number, so "12a" becomes " 12" and text
                         ' that does not start with a digit becomes 0.
-                        guidenumber += "guide_number =" + Str(Val(txtGuide.Text))
+                        sqlGuide += "guide_number =" + Str(Val(txtGuide.Text))
                 End Select
 
             End If
@@ -365,36 +365,36 @@ Partial Public Class frmMain
             ' rdaBlue sorts by blue_key and rdaYellow by yellow_key. If neither option is checked,
             ' no ORDER BY is added.
             If rdaBlue.Checked = True Then
-                If sqlUNID <> "" And sqlYellowKey = "" And guidenumber = "" Then
+                If sqlUNID <> "" And sqlName = "" And sqlGuide = "" Then
 
                     sqlUNID += " order by blue_key"
                 End If
 
-                If sqlYellowKey <> "" And guidenumber = "" Then
+                If sqlName <> "" And sqlGuide = "" Then
 
-                    sqlYellowKey += " order by blue_key"
+                    sqlName += " order by blue_key"
                 End If
 
-                If guidenumber <> "" Then
+                If sqlGuide <> "" Then
 
-                    guidenumber += " order by blue_key"
+                    sqlGuide += " order by blue_key"
                 End If
 
 
             End If
             If rdaYellow.Checked = True Then
-                If sqlUNID <> "" And sqlYellowKey = "" And guidenumber = "" Then
+                If sqlUNID <> "" And sqlName = "" And sqlGuide = "" Then
 
                     sqlUNID += " order by yellow_key"
                 End If
                 'build the query for name of material:
-                If sqlYellowKey <> "" And guidenumber = "" Then
+                If sqlName <> "" And sqlGuide = "" Then
 
-                    sqlYellowKey += " order by yellow_key"
+                    sqlName += " order by yellow_key"
                 End If
 
-                If guidenumber <> "" Then
-                    guidenumber += " order by yellow_key"
+                If sqlGuide <> "" Then
+                    sqlGuide += " order by yellow_key"
                 End If
             End If
 
@@ -403,23 +403,23 @@ Partial Public Class frmMain
             If sqlUNID <> "" Then
                 sqlResults = sqlUNID
             End If
-            If sqlYellowKey <> "" Then
+            If sqlName <> "" Then
                 If sqlUNID <> "" Then
-                    sqlResults += vbCrLf + "UNION" + vbCrLf + sqlYellowKey
+                    sqlResults += vbCrLf + "UNION" + vbCrLf + sqlName
                 Else
-                    sqlResults = sqlYellowKey
+                    sqlResults = sqlName
                 End If
 
 
             End If
 
-            If guidenumber <> "" Then
+            If sqlGuide <> "" Then
                 ' The guide part is appended after UNION when an earlier part exists; otherwise it
                 ' becomes the whole query.
-                If sqlYellowKey <> "" Or sqlUNID <> "" Then
-                    sqlResults += vbCrLf + "UNION" + vbCrLf + guidenumber
+                If sqlName <> "" Or sqlUNID <> "" Then
+                    sqlResults += vbCrLf + "UNION" + vbCrLf + sqlGuide
                 Else
-                    sqlResults = guidenumber
+                    sqlResults = sqlGuide
                 End If
             End If
 
