@@ -83,20 +83,20 @@ Public Class DataGridCellTips
 
                     'Now get the tip message from the datarow.
 
-                    Dim cs As String = main.Language
-                    Dim Waterb, czn, tih As String
-                    If cs = "english" Then
-                        Waterb = "Water Reactive Material"
-                        czn = "Chemical Warfare Agent"
-                        tih = "Toxic Inhalation Hazard"
-                    ElseIf cs = "francais" Then
-                        Waterb = "Matière réagissant à l'eau"
-                        czn = "Agent de guerre chimique"
-                        tih = "Toxique par inhalation"
-                    ElseIf cs = "espanol" Then
-                        Waterb = "Material Reactivo con el Agua"
-                        czn = "Arma Química"
-                        tih = "Riesgo de Inhalación Tóxica"
+                    Dim language As String = main.Language
+                    Dim waterTip, chemicalTip, toxicTip As String
+                    If language = "english" Then
+                        waterTip = "Water Reactive Material"
+                        chemicalTip = "Chemical Warfare Agent"
+                        toxicTip = "Toxic Inhalation Hazard"
+                    ElseIf language = "francais" Then
+                        waterTip = "Matière réagissant à l'eau"
+                        chemicalTip = "Agent de guerre chimique"
+                        toxicTip = "Toxique par inhalation"
+                    ElseIf language = "espanol" Then
+                        waterTip = "Material Reactivo con el Agua"
+                        chemicalTip = "Arma Química"
+                        toxicTip = "Riesgo de Inhalación Tóxica"
                     End If
 
                     ' The whole lowered value must match, so W and w both give the water-reactive
@@ -104,13 +104,13 @@ Public Class DataGridCellTips
                     Select Case cellValue.ToLower
                         Case "w"
                             tooltip1.Active = True
-                            tooltip1.SetToolTip(Me, Waterb)
+                            tooltip1.SetToolTip(Me, waterTip)
                         Case "z"
                             tooltip1.Active = True
-                            tooltip1.SetToolTip(Me, czn)
+                            tooltip1.SetToolTip(Me, chemicalTip)
                         Case "1"
                             tooltip1.Active = True
-                            tooltip1.SetToolTip(Me, tih)
+                            tooltip1.SetToolTip(Me, toxicTip)
                         Case Else
                             If Not Me.m_noTipCol.Contains(hit.Column) Then
                                 tooltip1.SetToolTip(Me, tipMessage)

@@ -212,7 +212,7 @@ Partial Public Class frmMain
     Private Sub setPrintLanguage()
       ' Takes the preview dialog's toolbar wherever it stands among the dialog's controls
       ' (Controls(1) on .NET, Controls(0) under Mono).
-      Dim pval As ToolBar = PrintPreviewDialog1.Controls.OfType(Of ToolBar)().First()
+      Dim previewBar As ToolBar = PrintPreviewDialog1.Controls.OfType(Of ToolBar)().First()
       Dim ctrl As Control
       Dim closeText As String
       Dim pageText As String
@@ -227,31 +227,31 @@ Partial Public Class frmMain
           PrintPreviewDialog1.Text = "Prévision d'impression"
           ' Button indices 0, 1 and 3 to 7 are relabelled; index 2 is left untouched in both
           ' translated branches.
-          pval.Buttons(0).ToolTipText = "Imprimer"
-          pval.Buttons(1).ToolTipText = "Bourdonnement"
-          pval.Buttons(3).ToolTipText = "1 page"
-          pval.Buttons(4).ToolTipText = "2 page"
-          pval.Buttons(5).ToolTipText = "3 pages"
-          pval.Buttons(6).ToolTipText = "4 pages"
-          pval.Buttons(7).ToolTipText = "6 pages"
+          previewBar.Buttons(0).ToolTipText = "Imprimer"
+          previewBar.Buttons(1).ToolTipText = "Bourdonnement"
+          previewBar.Buttons(3).ToolTipText = "1 page"
+          previewBar.Buttons(4).ToolTipText = "2 page"
+          previewBar.Buttons(5).ToolTipText = "3 pages"
+          previewBar.Buttons(6).ToolTipText = "4 pages"
+          previewBar.Buttons(7).ToolTipText = "6 pages"
           closeText = "Fermer"
           pageText = "Page"
         Case "espanol"
           PrintPreviewDialog1.Text = "Inspección previo de impresión"
           closeText = "Cierre"
           pageText = "Página"
-          pval.Buttons(0).ToolTipText = "Impresión"
-          pval.Buttons(1).ToolTipText = "Zumbido"
-          pval.Buttons(3).ToolTipText = "1 página"
-          pval.Buttons(4).ToolTipText = "2 páginas"
-          pval.Buttons(5).ToolTipText = "3 páginas"
-          pval.Buttons(6).ToolTipText = "4 páginas"
-          pval.Buttons(7).ToolTipText = "6 páginas"
+          previewBar.Buttons(0).ToolTipText = "Impresión"
+          previewBar.Buttons(1).ToolTipText = "Zumbido"
+          previewBar.Buttons(3).ToolTipText = "1 página"
+          previewBar.Buttons(4).ToolTipText = "2 páginas"
+          previewBar.Buttons(5).ToolTipText = "3 páginas"
+          previewBar.Buttons(6).ToolTipText = "4 páginas"
+          previewBar.Buttons(7).ToolTipText = "6 páginas"
       End Select
 
       ' Only controls whose text is still exactly "Close" or "Page" are renamed. A language
       ' outside the three cases leaves both strings unset.
-      For Each ctrl In pval.Controls
+      For Each ctrl In previewBar.Controls
         If ctrl.Text = "Close" Then
           ctrl.Text = closeText
         End If

@@ -25,8 +25,8 @@ Partial Public Class frmMain
         m_PihPName_Heading, m_PihPID_Heading, _
         m_FirstPName_Heading, m_firstPID_Heading, m_SecondPName_Heading, m_SecondPID_Heading, _
         m_ThirdPName_Heading, m_ThirdPID_Heading, m_water_reactive_heading, m_chemical_warfare_heading, m_pih_heading As String
-        Dim m_gc As New DataGridTableStyle()
-        m_gc.MappingName = m_table
+        Dim m_tableStyle As New DataGridTableStyle()
+        m_tableStyle.MappingName = m_table
 
         ' The integer passed to each enable-aware column is only a constructor argument. It runs 0
         ' to 16 in creation order, whether or not the column ends up in the style.
@@ -378,15 +378,15 @@ Partial Public Class frmMain
 
         ' Sorting is off and row headers are hidden for every table. The only exception is the
         ' Chemical case below, which turns sorting back on.
-        m_gc.AllowSorting = False
-        m_gc.RowHeadersVisible = False
+        m_tableStyle.AllowSorting = False
+        m_tableStyle.RowHeadersVisible = False
         ' The order of Add calls here sets the left-to-right column order. An m_table value
         ' matched by none of these cases leaves the style with no column styles.
         Select Case m_table
             ' The Yellow table leads with ID number, while Blue leads with material name. Both end
             ' with the hidden sentence and yellow key columns.
             Case "Yellow"
-                With m_gc.GridColumnStyles
+                With m_tableStyle.GridColumnStyles
                     .Add(m_id)
                     .Add(m_guidenumber)
                     .Add(m_name_of_material)
@@ -397,7 +397,7 @@ Partial Public Class frmMain
                     .Add(m_yellow_key)
                 End With
             Case "Blue"
-                With m_gc.GridColumnStyles
+                With m_tableStyle.GridColumnStyles
                     .Add(m_name_of_material)
                     .Add(m_guidenumber)
                     .Add(m_id)
@@ -408,18 +408,18 @@ Partial Public Class frmMain
                     .Add(m_yellow_key)
                 End With
             Case "Chemical"
-                With m_gc.GridColumnStyles
+                With m_tableStyle.GridColumnStyles
                     .Add(m_name_of_material)
                     .Add(m_guidenumber)
                     .Add(m_id)
                     .Add(m_fldKey)
                     .Add(m_sentence)
                 End With
-                m_gc.AllowSorting = True
+                m_tableStyle.AllowSorting = True
             ' Water is the only table that adds keyfield, PIH flag and the product name/id pairs.
             ' Each hidden id sits just after the name it belongs with.
             Case "Water"
-                With m_gc.GridColumnStyles
+                With m_tableStyle.GridColumnStyles
                     .Add(m_id)
                     .Add(m_guidenumber)
                     .Add(m_name_of_material)
@@ -437,7 +437,7 @@ Partial Public Class frmMain
             Case "TIH"
                 ' The TIH query has no guide number or PIH column: styles bound to nothing would
                 ' make Mono's grid drop the last distance column, so they are not added.
-                With m_gc.GridColumnStyles
+                With m_tableStyle.GridColumnStyles
                     .Add(m_id)
                     .Add(m_name_of_material)
                     .Add(m_spiso)
@@ -455,7 +455,7 @@ Partial Public Class frmMain
                 ' for it. Checked gives the ID-first order, and unchecked gives the name-first
                 ' order.
                 If rdaYellow.Checked Then
-                    With m_gc.GridColumnStyles
+                    With m_tableStyle.GridColumnStyles
                         .Add(m_id)
                         .Add(m_guidenumber)
                         .Add(m_name_of_material)
@@ -467,7 +467,7 @@ Partial Public Class frmMain
                         .Add(m_yellow_key)
                     End With
                 Else
-                    With m_gc.GridColumnStyles
+                    With m_tableStyle.GridColumnStyles
                         .Add(m_name_of_material)
                         .Add(m_guidenumber)
                         .Add(m_id)
@@ -483,14 +483,14 @@ Partial Public Class frmMain
         End Select
 
         ' Selected rows show black on light gray for every table.
-        m_gc.SelectionForeColor = Color.Black
-        m_gc.SelectionBackColor = Color.LightGray
+        m_tableStyle.SelectionForeColor = Color.Black
+        m_tableStyle.SelectionBackColor = Color.LightGray
         ' Clearing first leaves exactly one style on the grid. Adding a second style with the same
         ' MappingName would throw, so repeated calls (for example after a language change) depend
         ' on this Clear.
         m_datagrid.TableStyles.Clear()
 
-        m_datagrid.TableStyles.Add(m_gc)
+        m_datagrid.TableStyles.Add(m_tableStyle)
 
     End Sub
 

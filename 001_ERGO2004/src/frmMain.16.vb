@@ -19,10 +19,10 @@ Partial Public Class frmMain
         Dim firstnode As TreeNode
         ' Only elements 1 and 2 are used: the localized "ID" and "Guide" labels. Both start with a
         ' space so they sit apart from the brace and semicolon in node text.
-        Dim dgcontents(2) As String
+        Dim nodeLabels(2) As String
         Dim tmpwater As String
         Dim dg As DangerousGood
-        Dim i As Integer, tmpval As DataRow
+        Dim i As Integer, yellowRow As DataRow
         Dim tn As TreeNode
         Dim gases As ArrayList
         Dim dsYellow As DataSet
@@ -39,20 +39,20 @@ Partial Public Class frmMain
         Select Case strLang
             ' Add a history root message
             Case "english"
-                dgcontents(1) = " ID No.: "
-                dgcontents(2) = " Guide No.: "
+                nodeLabels(1) = " ID No.: "
+                nodeLabels(2) = " Guide No.: "
 
                 firstnode = tvHistory.Nodes.Add("History")
                 firstnode.Tag = "All"
             Case "espanol"
-                dgcontents(1) = " Numero de Identificación: "
-                dgcontents(2) = " Guia: "
+                nodeLabels(1) = " Numero de Identificación: "
+                nodeLabels(2) = " Guia: "
 
                 firstnode = tvHistory.Nodes.Add("Historial")
                 firstnode.Tag = "All"
             Case "francais"
-                dgcontents(1) = " NIP: "
-                dgcontents(2) = " Guide: "
+                nodeLabels(1) = " NIP: "
+                nodeLabels(2) = " Guide: "
 
                 firstnode = tvHistory.Nodes.Add("Historique")
                 firstnode.Tag = "All"
@@ -70,7 +70,7 @@ Partial Public Class frmMain
         Try
             ' The language string is concatenated straight into the SQL. Ordering by key
             ' descending puts the highest key at the top of the tree.
-            ds = m_TDGData.GetDataSet("select * from history where material_language='" & strLang.ToString & "' order by key desc", "History")
+            ds = m_TDGData.GetDataSet("select * from history where material_language='" & strLang & "' order by key desc", "History")
             ' With no history rows the tree is disabled but still shows the localized root node.
             If (ds.Tables("History").Rows.Count = 0) Then
                 tvHistory.Enabled = False
@@ -81,7 +81,7 @@ Partial Public Class frmMain
             For Each dr In ds.Tables("History").Rows
                 Dim tmpstr As String = ""
 
-                Select Case strLang.ToString
+                Select Case strLang
                     Case "english"
                         ' Each language has its own yellow table. All three are loaded under the
                         ' table name "Yellow" so the code below reads them the same way.
@@ -94,12 +94,12 @@ Partial Public Class frmMain
                 ' Only the first matching yellow row is used. If material_key has no match,
                 ' Rows(0) throws, the Catch shows the message, and later history rows are not
                 ' added.
-                tmpval = dsYellow.Tables("Yellow").Rows(0)
+                yellowRow = dsYellow.Tables("Yellow").Rows(0)
 
                 ' Example: name X, id_num 1234 and guide_num 125 in English give "X { ID No.:
                 ' 1234; Guide No.: 125 }".
-                Dim t As TreeNode = firstnode.Nodes.Add(CStr(tmpval("name_of_material")) & " {" & dgcontents(1).ToString & _
-                                                                CStr(dr.Item("id_num")) & ";" & dgcontents(2).ToString & _
+                Dim t As TreeNode = firstnode.Nodes.Add(CStr(yellowRow("name_of_material")) & " {" & nodeLabels(1) & _
+                                                                CStr(dr.Item("id_num")) & ";" & nodeLabels(2) & _
                                                                 dr.Item("guide_num") & " }")
                 t.ImageIndex = 0
                 t.SelectedImageIndex = 0
@@ -117,7 +117,7 @@ Partial Public Class frmMain
                 If dr.Item("water") IsNot DBNull.Value Then
                     tmpwater = CStr(dr.Item("water"))
 
-                    Select Case tmpwater.ToString
+                    Select Case tmpwater
                         Case "Y"
                             t.ImageIndex = 9
                             t.SelectedImageIndex = 9
@@ -129,10 +129,10 @@ Partial Public Class frmMain
                                     ' gasesProduced returns an ArrayList of DangerousGood objects
                                     ' for this ID and name. Each one becomes a child node with the
                                     ' toxic icon and an ID label, but no guide label.
-                                    gases = gasesProduced(dr.Item("id_num"), tmpval("name_of_material"))
+                                    gases = gasesProduced(dr.Item("id_num"), yellowRow("name_of_material"))
                                     For i = 0 To gases.Count - 1
                                         dg = CType(gases(i), DangerousGood)
-                                        Dim sn As TreeNode = t.Nodes.Add(dg.MaterialName & " {" & dgcontents(1) & dg.IDNumber & " }")
+                                        Dim sn As TreeNode = t.Nodes.Add(dg.MaterialName & " {" & nodeLabels(1) & dg.IDNumber & " }")
                                         sn.ImageIndex = 10
                                         sn.SelectedImageIndex = 10
                                     Next
@@ -602,27 +602,24 @@ Partial Public Class frmMain
     ''' the event arguments unchanged.
     ''' </summary>
     Public Sub SetEnableValues(ByVal sender As Object, ByVal e As DataGridCellxCellEnable.DataGridEnableEventArgs)
-        ' e.Row is copied into an Integer so that Contains boxes an Integer, matching the boxed
-        ' Integers stored in the row lists.
-        Dim tmprow As Integer = e.Row
 
         Select Case TabControl1.SelectedTab.Tag
             Case "Yellow Pages"
-                If g_YellowRows.Contains(tmprow) Then
+                If g_YellowRows.Contains(e.Row) Then
                     e.EnableValue = False 'Disable this row...
                     e.HighLight = "Yellow"
                 Else
                     e.EnableValue = True
                 End If
             Case "Blue Pages"
-                If g_BlueRows.Contains(tmprow) Then
+                If g_BlueRows.Contains(e.Row) Then
                     e.EnableValue = False 'Disable this row...
                     e.HighLight = "Blue"
                 Else
                     e.EnableValue = True
                 End If
             Case "Search"
-                If g_ResultRows.Contains(tmprow) Then
+                If g_ResultRows.Contains(e.Row) Then
                     e.EnableValue = False 'Disable this row...
 
                     ' Search hits take their colour from the radio button, so the hits show in the

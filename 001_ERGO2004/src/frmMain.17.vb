@@ -284,7 +284,7 @@ Partial Public Class frmMain
     Private Function getImages(ByVal m_filename As String) As Image
         Dim mAssembly As Assembly = Assembly.GetEntryAssembly()
         Dim appName As String
-        appName = mAssembly.GetName().Name.ToString()
+        appName = mAssembly.GetName().Name
         ' The lookup uses the entry assembly, not the one holding this form, so the images must be
         ' embedded in the executable that started the process.
         Dim strm As Stream = mAssembly.GetManifestResourceStream(appName + "." + m_filename)

@@ -24,7 +24,7 @@ Public Class frmTest
     Private Sub btnExecute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExecute.Click
 
         Dim DSData, DSData2 As DataSet
-        Dim action As DataColumn
+        Dim GreenGuideNumber As DataColumn
         Dim GreenKey As DataColumn
         Dim GreenName As DataColumn
         Dim DRData, DRData2, DRData3 As DataRow
@@ -36,7 +36,7 @@ Public Class frmTest
         DSData = New DataSet()
         GreenKey = New DataColumn
         GreenName = New DataColumn
-        action = New DataColumn
+        GreenGuideNumber = New DataColumn
 
         DSData.Tables.Add("GreenGuide")
 
@@ -48,9 +48,9 @@ Public Class frmTest
         GreenName.DataType = System.Type.GetType("System.String")
         DSData.Tables("GreenGuide").Columns.Add(GreenName)
 
-        action.ColumnName = "Guide_number"
-        action.DataType = System.Type.GetType("System.Int32")
-        DSData.Tables("GreenGuide").Columns.Add(action)
+        GreenGuideNumber.ColumnName = "Guide_number"
+        GreenGuideNumber.DataType = System.Type.GetType("System.Int32")
+        DSData.Tables("GreenGuide").Columns.Add(GreenGuideNumber)
 
         With DSData.Tables("GreenGuide")
 
@@ -128,7 +128,7 @@ Public Class frmTest
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Dim DSData As DataSet
-        Dim action As DataColumn
+        Dim GreenGuideNumber As DataColumn
         Dim GreenKey As DataColumn
         Dim GreenName As DataColumn
         Dim DRData As DataRow
@@ -136,7 +136,7 @@ Public Class frmTest
         DSData = New DataSet()
         GreenKey = New DataColumn
         GreenName = New DataColumn
-        action = New DataColumn
+        GreenGuideNumber = New DataColumn
 
         DSData.Tables.Add("Test")
 
@@ -148,9 +148,9 @@ Public Class frmTest
         GreenName.DataType = System.Type.GetType("System.String")
         DSData.Tables("Test").Columns.Add(GreenName)
 
-        action.ColumnName = "Guide_number"
-        action.DataType = System.Type.GetType("System.Int32")
-        DSData.Tables("Test").Columns.Add(action)
+        GreenGuideNumber.ColumnName = "Guide_number"
+        GreenGuideNumber.DataType = System.Type.GetType("System.Int32")
+        DSData.Tables("Test").Columns.Add(GreenGuideNumber)
 
         With DSData.Tables("Test")
             DRData = .NewRow()

@@ -37,14 +37,14 @@ Inherits DataGridTextBoxColumn
     End Sub
 
     Protected Overloads Overrides Sub Paint(ByVal g As Graphics, ByVal bounds As Rectangle, ByVal source As CurrencyManager, ByVal rowNum As Integer, ByVal backBrush As Brush, ByVal foreBrush As Brush, ByVal alignToRight As Boolean)
-        Dim dgTableForegroundColor As Font = Me.DataGridTableStyle.DataGrid.Font
+        Dim dgTableFont As Font = Me.DataGridTableStyle.DataGrid.Font
         Dim boundWidth As Integer = bounds.Width
         ' Line height comes from a fixed sample of letters and digits, so every wrapped line takes
         ' the same step whatever it holds.
-        Dim fontHeight As Single = g.MeasureString("ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz1234567890", dgTableForegroundColor).Height
+        Dim fontHeight As Single = g.MeasureString("ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz1234567890", dgTableFont).Height
 
         Dim stringValue As String = GetText(source, rowNum)
-        Dim stringArrayBoundaryList As ArrayList = GetArrayList(g, stringValue, dgTableForegroundColor, boundWidth)
+        Dim stringArrayBoundaryList As ArrayList = GetArrayList(g, stringValue, dgTableFont, boundWidth)
 
         Dim enable As Boolean = True
         Dim enableArgs As New DataGridEnableEventArgs(rowNum, _col, enable)
@@ -74,7 +74,7 @@ Inherits DataGridTextBoxColumn
             ' Lines stack at a fixed step, e.g. with a 13-pixel line height the third line starts
             ' 26 pixels below the cell top.
             yLoc = bounds.Y + (i * fontHeight)
-            g.DrawString(str, dgTableForegroundColor, foreBrush, bounds.X, yLoc)
+            g.DrawString(str, dgTableFont, foreBrush, bounds.X, yLoc)
         Next i
     End Sub
     ''' <summary>
