@@ -23,7 +23,7 @@ Partial Public Class frmMain
 
         Dim m_dangergas As DangerousGood
         Dim m_i As Integer
-        Dim m_item As String = ""
+        Dim m_message As String = ""
         Dim m_itemlist As String = ""
         Dim m_obox As ZalveNex.frmMessageBox
 
@@ -40,43 +40,43 @@ Partial Public Class frmMain
         ' returns when m_prompt is False.
         Select Case main.Language
             Case "english"
-                m_item = "WARNING: Toxic Inhalation Hazard!" & vbCrLf & vbCrLf
+                m_message = "WARNING: Toxic Inhalation Hazard!" & vbCrLf & vbCrLf
                 ' More than one gas selects the plural title and the "for each gas" sentence;
                 ' exactly one selects the singular forms.
                 If m_gases.Count > 1 Then
-                    m_item = m_item & m_material.MaterialName & ", ID No. " & m_material.IDNumber & _
+                    m_message = m_message & m_material.MaterialName & ", ID No. " & m_material.IDNumber & _
                             ", produces large amounts of toxic vapours of " & _
                             m_itemlist & " when spilled in water." & vbCrLf & vbCrLf & "Pertinent information can be displayed for each gas by selecting it from the list at the top left of the green header."
-                    m_obox = New ZalveNex.frmMessageBox(m_item, "Gases Produced", "OK", DialogResult.Yes, "", DialogResult.Cancel, 230, 230, True)
+                    m_obox = New ZalveNex.frmMessageBox(m_message, "Gases Produced", "OK", DialogResult.Yes, "", DialogResult.Cancel, 230, 230, True)
                 Else
-                    m_item = m_item & m_material.MaterialName & ", ID No. " & m_material.IDNumber & _
+                    m_message = m_message & m_material.MaterialName & ", ID No. " & m_material.IDNumber & _
                     ", produces large amounts of toxic vapours of " & _
                     m_itemlist & " when spilled in water." & vbCrLf & vbCrLf & "Pertinent information can be displayed for this gas by selecting it from the list at the top left of the green header."
-                    m_obox = New ZalveNex.frmMessageBox(m_item, "Gas Produced", "OK", DialogResult.Yes, "", DialogResult.Cancel, 230, 230, True)
+                    m_obox = New ZalveNex.frmMessageBox(m_message, "Gas Produced", "OK", DialogResult.Yes, "", DialogResult.Cancel, 230, 230, True)
                 End If
             Case "francais"
-                m_item = "ATTENTION: Toxique par inhalation!" & vbCrLf & vbCrLf
+                m_message = "ATTENTION: Toxique par inhalation!" & vbCrLf & vbCrLf
                 If m_gases.Count > 1 Then
-                    m_item = m_item & m_material.MaterialName & ", NIP " & m_material.IDNumber & _
+                    m_message = m_message & m_material.MaterialName & ", NIP " & m_material.IDNumber & _
                     ", génère de grandes quantités de vapeurs toxiques de " & m_itemlist & " lors d'un déversement dans l'eau." & vbCrLf & vbCrLf & "Les informations particulières pour chacun des gaz peuvent être visualisées en les sélectionnant à partir de la liste située au haut de la page, à gauche de l'entête verte."
-                    m_obox = New ZalveNex.frmMessageBox(m_item, "Gaz produits", "OK", DialogResult.Yes, "", DialogResult.Cancel, 230, 230, True)
+                    m_obox = New ZalveNex.frmMessageBox(m_message, "Gaz produits", "OK", DialogResult.Yes, "", DialogResult.Cancel, 230, 230, True)
                 Else
-                    m_item = m_item & m_material.MaterialName & ", NIP " & m_material.IDNumber & _
+                    m_message = m_message & m_material.MaterialName & ", NIP " & m_material.IDNumber & _
                     ", génère de grandes quantités de vapeurs toxiques de " & m_itemlist & " lors d'un déversement dans l'eau." & vbCrLf & vbCrLf & "Les informations particulières pour ce gaz peuvent être visualisées en le sélectionnant à partir de la liste située au haut de la page, à gauche de l'entête verte."
-                    m_obox = New ZalveNex.frmMessageBox(m_item, "Gaz produit", "OK", DialogResult.Yes, "", DialogResult.Cancel, 230, 230, True)
+                    m_obox = New ZalveNex.frmMessageBox(m_message, "Gaz produit", "OK", DialogResult.Yes, "", DialogResult.Cancel, 230, 230, True)
                 End If
             ' The Spanish singular and plural messages share the same body text and differ only in
             ' the title, and both pass 300 rather than 230 as the first numeric argument.
             Case "espanol"
-                m_item = "PELIGRO: Riesgo de Inhalación Tóxica!" & vbCrLf & vbCrLf
+                m_message = "PELIGRO: Riesgo de Inhalación Tóxica!" & vbCrLf & vbCrLf
                 If m_gases.Count > 1 Then
-                    m_item = m_item & m_material.MaterialName & ", NIP " & m_material.IDNumber & _
+                    m_message = m_message & m_material.MaterialName & ", NIP " & m_material.IDNumber & _
                    ", produce grandes cantidades de vapores tóxicos de " & m_itemlist & " cuando es derramado en agua." & vbCrLf & vbCrLf & "Se puede mostrar más información acerca del gas producido, seleccionándolo de la lista en el superior izquierdo de color verde."
-                    m_obox = New ZalveNex.frmMessageBox(m_item, "Gases Producidos", "OK", DialogResult.Yes, "", DialogResult.Cancel, 300, 230, True)
+                    m_obox = New ZalveNex.frmMessageBox(m_message, "Gases Producidos", "OK", DialogResult.Yes, "", DialogResult.Cancel, 300, 230, True)
                 Else
-                    m_item = m_item & m_material.MaterialName & ", NIP " & m_material.IDNumber & _
+                    m_message = m_message & m_material.MaterialName & ", NIP " & m_material.IDNumber & _
                    ", produce grandes cantidades de vapores tóxicos de " & m_itemlist & " cuando es derramado en agua." & vbCrLf & vbCrLf & "Se puede mostrar más información acerca del gas producido, seleccionándolo de la lista en el superior izquierdo de color verde."
-                    m_obox = New ZalveNex.frmMessageBox(m_item, "Gas Producido", "OK", DialogResult.Yes, "", DialogResult.Cancel, 300, 230, True)
+                    m_obox = New ZalveNex.frmMessageBox(m_message, "Gas Producido", "OK", DialogResult.Yes, "", DialogResult.Cancel, 300, 230, True)
                 End If
 
         End Select

@@ -36,14 +36,12 @@ Public Class ucGuidePage
             Return lblTitle.Text
         End Get
         Set(ByVal Value As String)
-            Dim strnew As String = Value
-            Dim fnt As Font = lblTitle.Font
             ' A 5000-pixel height bound with the label's width makes MeasureString wrap the text
             ' at that width and report the wrapped height, so a title needing two lines measures
             ' about twice one line.
             Dim stringSizeNew As New SizeF(lblTitle.Width, 5000)
             Dim g As Graphics = System.Drawing.Graphics.FromHwnd(lblTitle.Handle)
-            Dim stringSize As SizeF = g.MeasureString(strnew, fnt, stringSizeNew)
+            Dim stringSize As SizeF = g.MeasureString(Value, lblTitle.Font, stringSizeNew)
             g.Dispose()
             lblTitle.Text = Value
             lblTitle.Height = CInt(stringSize.Height)
@@ -58,11 +56,9 @@ Public Class ucGuidePage
             Return lblProduct.Text
         End Get
         Set(ByVal Value As String)
-            Dim strnew As String = Value
-            Dim fnt2 As Font = lblProduct.Font
             Dim stringSizeNew As New SizeF(lblProduct.Width, 5000)
             Dim g As Graphics = System.Drawing.Graphics.FromHwnd(lblProduct.Handle)
-            Dim stringSize As SizeF = g.MeasureString(strnew, fnt2, stringSizeNew)
+            Dim stringSize As SizeF = g.MeasureString(Value, lblProduct.Font, stringSizeNew)
             g.Dispose()
             lblProduct.Text = Value
             ' With the product label at its designer top of 40, one line gives a 16-pixel label
