@@ -8,7 +8,7 @@ Public Class AccessDataTests
     Friend Shared ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
     Private ReadOnly m_data As New AccessData("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + Folder + "\guide2004.mdb;Persist Security Info=False")
 
-    ' The search's SELECT (frmMain.8.vb) before its criterion.
+    ' The search's SELECT (frmMain.LoadSearchAndTabs.vb) before its criterion.
     Private Const Search As String = "SELECT id,name_of_material," +
         "guide_number&polymerization as guidenumber, yellow_key, blue_key,pih,water_reactive,chemical_warfare, sentences " +
         "FROM Yellow, sentences_english, guides_pages " +
