@@ -606,9 +606,9 @@ Partial Public Class frmMain
         Me.lblUNID.AutoSize = CType(resources.GetObject("lblUNID.AutoSize"), Boolean)
         Me.lblUNID.Dock = CType(resources.GetObject("lblUNID.Dock"), System.Windows.Forms.DockStyle)
         Me.lblUNID.Enabled = CType(resources.GetObject("lblUNID.Enabled"), Boolean)
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
+        InitializeSearchAndWhitePages()
+        InitializeIndexGuideAndTables()
+        InitializeHistoryAndToolbar()
 
     End Sub
 

@@ -11,9 +11,7 @@ Partial Public Class frmMain
 
 #End Region
 
-#Region "Rest of Class"
-
-#Region "WebBrowser Control Writing"
+#Region "Gases Produced Message"
     ''' <summary>
     ''' Joins the names of the gases in m_gases into one comma-separated list and builds a warning
     ''' in the language chosen by main.Language. It picks singular or plural wording and title from
@@ -296,6 +294,5 @@ Partial Public Class frmMain
 
     End Function
 
-#End Region
 
 End Class
