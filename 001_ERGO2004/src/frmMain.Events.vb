@@ -417,7 +417,7 @@ Partial Public Class frmMain
 
 #Region " Events History treeview "
 
-    Private Sub tvHistory_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tvHistory.MouseUp
+    Private Sub tvHistory_MenuMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tvHistory.MouseUp
       Dim strHistoryMnu As String 'History menu text
       Dim promptDeleteHistoryMnu As String 'Delete History menu prompt
       Select Case e.Button
