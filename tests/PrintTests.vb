@@ -41,6 +41,7 @@ Public Class PrintTests
 
     Public Shared Sub PrintWhitePage(ByVal w As frmMain)
         Glossary(w)
+        w.mnuPrintPreview.PerformClick()
         ProgramRun.PrintFromPreview = True
         w.mnuPrint.PerformClick()
     End Sub

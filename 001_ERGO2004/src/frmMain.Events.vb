@@ -205,8 +205,6 @@ Partial Public Class frmMain
             Me.PrintDialog1.ShowDialog()
           End If
       End Select
-      ' The icon is loaded anew for each preview, so this one goes with its close.
-      icon.Dispose()
     End Sub
 
     Private Sub setPrintLanguage()
